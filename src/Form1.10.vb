@@ -1,7 +1,6 @@
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Dim last2nd_SelStart, last2nd_SelLength As Object
     Private Sub RemoveLeadingAndTrailingSpacesToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles RemoveLeadingAndTrailingSpacesToolStripMenuItem.Click
         ' With Resume Next, a failing statement is skipped and the method carries on, so the
         ' cursor is still reset at the end.

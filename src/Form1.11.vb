@@ -275,9 +275,9 @@ Partial Public Class Form1
             ' backslash, and it stays "" when the name has none.
             For l = Len(OpenFileDialog2.FileName) To 1 Step -1
 
-                If Right(Left(OpenFileDialog2.FileName, l), 1) = "\" Then
+                If Strings.Right(Strings.Left(OpenFileDialog2.FileName, l), 1) = "\" Then
 
-                    thisFolder = Left(OpenFileDialog2.FileName, l)
+                    thisFolder = Strings.Left(OpenFileDialog2.FileName, l)
                     Exit For
 
                 End If
@@ -322,7 +322,7 @@ Partial Public Class Form1
             End If
 
             ' Only the help files lose one leading CRLF.
-            If OpenFileDialog2.FileName = My.Application.Info.DirectoryPath & "\Hilfe.txt" Or OpenFileDialog2.FileName = My.Application.Info.DirectoryPath & "\Help.txt" Then If Left(TextBox2.Text, 2) = Chr(13) & Chr(10) Then TextBox2.Text = Right(TextBox2.Text, Len(TextBox2.Text) - 2)
+            If OpenFileDialog2.FileName = My.Application.Info.DirectoryPath & "\Hilfe.txt" Or OpenFileDialog2.FileName = My.Application.Info.DirectoryPath & "\Help.txt" Then If Strings.Left(TextBox2.Text, 2) = Chr(13) & Chr(10) Then TextBox2.Text = Strings.Right(TextBox2.Text, Len(TextBox2.Text) - 2)
 
             last2nd_U8 = 1
 

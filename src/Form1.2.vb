@@ -94,8 +94,8 @@ Partial Public Class Form1
                 ' "C:\Docs\a.txt" gives "C:\Docs\". Without a backslash, tempstr stays empty and
                 ' that empty value is saved.
                 For i As Integer = Len(OpenFileDialog1.FileName) To 1 Step -1
-                    If Right(Left(OpenFileDialog1.FileName, i), 1) = "\" Then
-                        tempstr = Left(OpenFileDialog1.FileName, i)
+                    If Strings.Right(Strings.Left(OpenFileDialog1.FileName, i), 1) = "\" Then
+                        tempstr = Strings.Left(OpenFileDialog1.FileName, i)
                         Exit For
                     End If
                 Next i
@@ -139,7 +139,7 @@ Partial Public Class Form1
         ' Every Exit Sub below comes after the cursor is reset, so the wait cursor never stays.
         Me.Cursor = Cursors.WaitCursor
 
-        Dim antwort, help_text = 0, error_text = 0, utf8_modus = 0
+        Dim antwort As Object, help_text = 0, error_text = 0, utf8_modus = 0
         Do ' 1
 5:
             If OpenFileDialog1.FileName = My.Application.Info.DirectoryPath + "\Hilfe.txt" Or OpenFileDialog1.FileName = My.Application.Info.DirectoryPath + "\Help.txt" Then ' 5
@@ -171,8 +171,8 @@ Partial Public Class Form1
 
                 If OpenFileDialog1.FileName = My.Application.Info.DirectoryPath + "\Hilfe.txt" Or OpenFileDialog1.FileName = My.Application.Info.DirectoryPath + "\Help.txt" Then ' 6
                     ' Help files drop one leading empty line.
-                    If Left(TextBox1.Text, 2) = vbCrLf Then ' 7
-                        TextBox1.Text = Right(TextBox1.Text, Len(TextBox1.Text) - 2)
+                    If Strings.Left(TextBox1.Text, 2) = vbCrLf Then ' 7
+                        TextBox1.Text = Strings.Right(TextBox1.Text, Len(TextBox1.Text) - 2)
                     End If ' 7
                 End If ' 6
                 isUTF8 = 1 : discardU8 = 0

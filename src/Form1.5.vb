@@ -1,16 +1,6 @@
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    ''' <summary>
-    ''' These are Object and start as Nothing. Nothing = 1 is False, so every dialog counts as
-    ''' closed until its flag is set.
-    ''' </summary>
-    Dim ctrlPressed As Object
-    Dim isMinimized As Object
-    Dim coUndoSelStart As Object
-    Dim coUndoSelLength As Object
-    Dim searchIsOpen, replaceIsOpen, gotoIsOpen As Object
-
     Sub loadDesign()
         On Error Resume Next
         ' With no stored value the default is 6 (Bronze). A value outside 0 to 10 matches no

@@ -1,10 +1,6 @@
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Dim isUTF8 As Object
-    Dim notNow As Object
-    Dim quitAfterSaving As Object
-
     Private Sub PropertiesToolStripMenuItem_Click(
                 ByVal sender As System.Object,
                 ByVal e As System.EventArgs

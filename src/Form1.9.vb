@@ -409,7 +409,7 @@ Partial Public Class Form1
         ' If the document had no unsaved changes and the dialog returned the text unchanged, the
         ' changes flag is cleared again after the text is written back.
         If changes = 0 And TextBox1.SelectedText = Form2.workCopy.Text Then mUndoLater = 1
-        If Asc(Right(Form2.workCopy.Text, 1)) = 10 Then
+        If Asc(Strings.Right(Form2.workCopy.Text, 1)) = 10 Then
             TextBox1.SelectedText = Form2.workCopy.Text
         Else
             Form2.workCopy.SelectAll()

@@ -2,37 +2,11 @@
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-    Dim oldChanges
-    Dim discardU8
-    Dim fullScreen
     ''' <summary>
-    ''' Unlike its untyped neighbours this is a String, yet it still starts as Nothing. VB's =
-    ''' operator treats Nothing as equal to "", so a test against "" also holds before the first
-    ''' assignment.
-    ''' </summary>
-    Dim last2nd As String
-    Dim last2nd_U8
-    Dim mft
-    ''' <summary>
-    ''' Also a String that starts as Nothing rather than an empty string; the note on last2nd
-    ''' applies here too.
+    ''' A String that starts as Nothing rather than an empty string. VB's = operator treats Nothing
+    ''' as equal to "", so a test against "" also holds before the first assignment.
     ''' </summary>
     Dim oldRes As String
-
-    ''' <summary>
-    ''' This start and length pair reads as 0 in arithmetic until assigned.
-    ''' </summary>
-    Dim lastSelStart
-    Dim lastSelLength
-
-    ''' <summary>
-    ''' Like the other start and length pairs, these read as 0 until assigned.
-    ''' </summary>
-    Dim StrgT_St
-    Dim StrgT_Len
-
-    Dim StrgT2_St
-    Dim StrgT2_Len
 
     'Wird vom Windows Form-Designer benötigt.
     Private components As System.ComponentModel.IContainer
