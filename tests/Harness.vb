@@ -1,0 +1,171 @@
+Imports System.Diagnostics
+Imports System.Reflection
+Imports System.Threading
+
+''' <summary>
+''' Drives the program in this process: the Form1 default instance, its menus and controls, and
+''' every modal dialog it opens, answered through the dialog's own controls in the order the test
+''' announced with Answer.
+''' </summary>
+Module Harness
+    Public ReadOnly Errors As New List(Of String)
+    ''' <summary>Title and text of every modal dialog that appeared, as "title|text".</summary>
+    Public ReadOnly Messages As New List(Of String)
+    Private ReadOnly answers As New Queue(Of KeyValuePair(Of String, Action(Of Form)))
+    Private ReadOnly seen As New HashSet(Of Form)
+    Private WithEvents watch As New System.Windows.Forms.Timer With {.Interval = 40}
+
+    Public ReadOnly Property F1 As Editor.Form1
+        Get
+            Return Editor.My.MyProject.Forms.Form1
+        End Get
+    End Property
+
+    Public ReadOnly Property F2 As Editor.Form2
+        Get
+            Return Editor.My.MyProject.Forms.Form2
+        End Get
+    End Property
+
+    Public ReadOnly Property Home As String
+        Get
+            Return Environment.GetEnvironmentVariable("HOME")
+        End Get
+    End Property
+
+    Public ReadOnly Property AppDir As String
+        Get
+            Return Path.GetDirectoryName(GetType(Harness).Assembly.Location)
+        End Get
+    End Property
+
+    ''' <summary>The next modal dialog must have a title containing title; act answers it.</summary>
+    Sub Answer(title As String, act As Action(Of Form))
+        answers.Enqueue(New KeyValuePair(Of String, Action(Of Form))(title, act))
+        watch.Start()
+    End Sub
+
+    Sub Answer(title As String, button As String)
+        Answer(title, Sub(f) Click(f, button))
+    End Sub
+
+    Private Sub watch_Tick(sender As Object, e As EventArgs) Handles watch.Tick
+        seen.RemoveWhere(Function(f) f.IsDisposed OrElse Not f.Visible)
+        For Each f In Application.OpenForms.Cast(Of Form)().ToList()
+            If Not f.Modal OrElse Not f.Visible OrElse seen.Contains(f) Then Continue For
+            seen.Add(f)
+            Dim text = MessageText(f)
+            Messages.Add(f.Text & "|" & text)
+            If answers.Count = 0 Then
+                Errors.Add("unexpected dialog '" & f.Text & "' " & text)
+                Dim close = FindAll(Of Button)(f).FirstOrDefault(Function(b) b.Text = "Cancel" OrElse b.Text = "No" OrElse b.Text = "OK")
+                If close Is Nothing Then f.BeginInvoke(New Action(AddressOf f.Close)) Else f.BeginInvoke(New Action(AddressOf close.PerformClick))
+            Else
+                Dim a = answers.Dequeue()
+                If Not f.Text.Contains(a.Key) Then Errors.Add("expected dialog '" & a.Key & "' but got '" & f.Text & "' " & text)
+                f.BeginInvoke(New Action(Sub() a.Value.Invoke(f)))
+            End If
+        Next
+    End Sub
+
+    ''' <summary>The text of a message box (Mono keeps it in a private field).</summary>
+    Function MessageText(f As Form) As String
+        Dim fi = f.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic)
+        Return If(fi Is Nothing, "", CStr(fi.GetValue(f)))
+    End Function
+
+    Function FindAll(Of T As Control)(c As Control) As List(Of T)
+        Dim found As New List(Of T)
+        For Each k As Control In c.Controls
+            If TypeOf k Is T Then found.Add(DirectCast(k, T))
+            found.AddRange(FindAll(Of T)(k))
+        Next
+        Return found
+    End Function
+
+    ''' <summary>Clicks the visible button whose text, without its access key, is text.</summary>
+    Sub Click(f As Control, text As String)
+        Dim b = FindAll(Of Button)(f).FirstOrDefault(Function(x) x.Visible AndAlso x.Text.Replace("&", "") = text)
+        If b Is Nothing Then Errors.Add("no button '" & text & "' in '" & f.Text & "'") : Return
+        b.PerformClick()
+    End Sub
+
+    Sub Pump(ms As Integer)
+        Dim until = DateTime.Now.AddMilliseconds(ms)
+        Do While DateTime.Now < until
+            Application.DoEvents()
+            Thread.Sleep(5)
+        Loop
+    End Sub
+
+    Sub WaitFor(what As String, cond As Func(Of Boolean), Optional seconds As Integer = 20)
+        Dim until = DateTime.Now.AddSeconds(seconds)
+        Do Until cond()
+            If DateTime.Now > until Then Throw New Exception("timed out waiting for " & what)
+            Application.DoEvents()
+            Thread.Sleep(5)
+        Loop
+    End Sub
+
+    ''' <summary>Waits until every announced dialog has been answered and closed.</summary>
+    Sub Answered()
+        WaitFor("the announced dialogs", Function() answers.Count = 0 AndAlso
+            Not Application.OpenForms.Cast(Of Form)().Any(Function(f) f.Modal AndAlso f.Visible))
+        Pump(50)
+    End Sub
+
+    ''' <summary>The licence dialog answered as a user does: language, Continue, accept, Continue.</summary>
+    Sub AcceptLicence(f As Form, language As String)
+        Dim d = DirectCast(f, Editor.Form10)
+        d.ComboBox1.SelectedItem = language
+        d.Button2.PerformClick()
+        d.CheckBox1.Checked = True
+        d.Button2.PerformClick()
+    End Sub
+
+    ''' <summary>A first start: the licence accepted, then the one-time Options dialog cancelled.</summary>
+    Sub StartEditor(Optional language As String = "English")
+        Answer("Setup", Sub(f) AcceptLicence(f, language))
+        Answer("Option", Sub(f) DirectCast(f, Editor.Form4).Button2.PerformClick())
+        StartAgain()
+    End Sub
+
+    ''' <summary>Shows the window as the program's start does and waits for its fade-in.</summary>
+    Sub StartAgain()
+        F1.Show()
+        WaitFor("the window to fade in", Function() F1.Opacity >= 1)
+        Answered()
+    End Sub
+
+    ''' <summary>Sets the main text as if loaded, unchanged, with the caret at start.</summary>
+    Sub SetText(text As String, Optional selStart As Integer = 0, Optional selLength As Integer = 0)
+        F1.TextBox1.Focus()
+        F1.TextBox1.Text = text
+        F1.TextBox1.ClearUndo()
+        F1.TextBox1.Select(selStart, selLength)
+    End Sub
+
+    Sub Finish()
+        Pump(100)
+        If answers.Count > 0 Then Errors.Add("dialogs announced but not shown: " & String.Join(", ", answers.Select(Function(a) a.Key)))
+    End Sub
+
+    Sub Check(cond As Boolean, what As String)
+        If Not cond Then Throw New Exception("check failed: " & what)
+    End Sub
+
+    Sub Equal(expected As Object, actual As Object, what As String)
+        If Not Object.Equals(expected, actual) Then
+            Throw New Exception(what & ": expected <" & Show(expected) & "> but was <" & Show(actual) & ">")
+        End If
+    End Sub
+
+    Private Function Show(o As Object) As String
+        Return If(o Is Nothing, "Nothing", o.ToString().Replace(vbCr, "\r").Replace(vbLf, "\n"))
+    End Function
+
+    ''' <summary>A stored setting of the program, as GetSetting reads it.</summary>
+    Function Setting(section As String, key As String) As String
+        Return GetSetting("SELRINO Text File Editor gen1", section, key, "")
+    End Function
+End Module
