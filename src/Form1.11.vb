@@ -271,11 +271,11 @@ Partial Public Class Form1
         Else
 
 
-            ' This scans backwards for the last backslash. thisFolder keeps the trailing
-            ' backslash, and it stays "" when the name has none.
+            ' This scans backwards for the last path separator ("\" on Windows). thisFolder keeps
+            ' the trailing separator, and it stays "" when the name has none.
             For l = Len(OpenFileDialog2.FileName) To 1 Step -1
 
-                If Strings.Right(Strings.Left(OpenFileDialog2.FileName, l), 1) = "\" Then
+                If Strings.Right(Strings.Left(OpenFileDialog2.FileName, l), 1) = IO.Path.DirectorySeparatorChar Then
 
                     thisFolder = Strings.Left(OpenFileDialog2.FileName, l)
                     Exit For

@@ -90,11 +90,11 @@ Partial Public Class Form1
             Else ' 8
 
                 Dim tempstr = ""
-                ' This scans backwards for the last backslash and keeps the path up to it, e.g.
-                ' "C:\Docs\a.txt" gives "C:\Docs\". Without a backslash, tempstr stays empty and
+                ' This scans backwards for the last path separator and keeps the path up to it, e.g.
+                ' "C:\Docs\a.txt" gives "C:\Docs\". Without a separator, tempstr stays empty and
                 ' that empty value is saved.
                 For i As Integer = Len(OpenFileDialog1.FileName) To 1 Step -1
-                    If Strings.Right(Strings.Left(OpenFileDialog1.FileName, i), 1) = "\" Then
+                    If Strings.Right(Strings.Left(OpenFileDialog1.FileName, i), 1) = IO.Path.DirectorySeparatorChar Then
                         tempstr = Strings.Left(OpenFileDialog1.FileName, i)
                         Exit For
                     End If

@@ -39,10 +39,10 @@ Partial Public Class Form1
         If SaveFileDialog1.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
             Me.Cursor = Cursors.WaitCursor
             Dim TargetFolder As String = ""
-            ' Scans back from the end for the last backslash so that TargetFolder keeps the
-            ' trailing "\", e.g. "C:\Docs\a.txt" gives "C:\Docs\". With no backslash it stays "".
+            ' Scans back from the end for the last path separator so that TargetFolder keeps it,
+            ' e.g. "C:\Docs\a.txt" gives "C:\Docs\". With no separator it stays "".
             For count As Integer = Len(SaveFileDialog1.FileName) To 1 Step -1
-                If Strings.Right(Strings.Left(SaveFileDialog1.FileName, count), 1) = "\" Then
+                If Strings.Right(Strings.Left(SaveFileDialog1.FileName, count), 1) = IO.Path.DirectorySeparatorChar Then
                     TargetFolder = Strings.Left(SaveFileDialog1.FileName, count)
                     Exit For 'Echten Pfad für Datei herausfinden
                 End If

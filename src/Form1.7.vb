@@ -15,10 +15,10 @@ Partial Public Class Form1
 
         If Form2.FocusOn.Text = "1" Then
 
-            ' Scans backwards for the last backslash, so Path keeps its trailing "\"; a name with
-            ' no backslash, including an empty one, leaves Path empty.
+            ' Scans backwards for the last path separator, so Path keeps it at its end; a name with
+            ' no separator, including an empty one, leaves Path empty.
             For i = Len(OpenFileDialog2.FileName) To 1 Step -1
-                If Strings.Right(Strings.Left(OpenFileDialog2.FileName, i), 1) = "\" Then
+                If Strings.Right(Strings.Left(OpenFileDialog2.FileName, i), 1) = IO.Path.DirectorySeparatorChar Then
                     Path = Strings.Left(OpenFileDialog2.FileName, i)
                     Exit For
                 End If
@@ -83,11 +83,11 @@ Partial Public Class Form1
                 ' Len counts the characters in the text box, and the line count is the line of the
                 ' last character index plus one, so empty text shows 1 line.
                 Form3.Label2.Text = fN + vbCrLf + vbCrLf + pA + vbCrLf + vbCrLf + Len(TextBox2.Text).ToString("N0")
-                Form3.Label2.Text = Form3.Label2.Text + " Bytes" + vbCrLf + (TextBox2.GetLineFromCharIndex(Len(TextBox2.Text)) + 1).ToString("N0")
+                Form3.Label2.Text = Form3.Label2.Text + " Bytes" + vbCrLf + (TextBox2.GetLineFromCharIndex(Len(TextBox2.Text)) - TextBox2.GetLineFromCharIndex(0) + 1).ToString("N0")
             Else
                 Form3.Label1.Text = "File name" + ":" + vbCrLf + vbCrLf + "Path" + ":" + vbCrLf + vbCrLf + "Size" + ":" + vbCrLf + "Lines" + ":"
                 Form3.Label2.Text = fN + vbCrLf + vbCrLf + pA + vbCrLf + vbCrLf + Len(TextBox2.Text).ToString("N0")
-                Form3.Label2.Text = Form3.Label2.Text + " bytes" + vbCrLf + (TextBox2.GetLineFromCharIndex(Len(TextBox2.Text)) + 1).ToString("N0")
+                Form3.Label2.Text = Form3.Label2.Text + " bytes" + vbCrLf + (TextBox2.GetLineFromCharIndex(Len(TextBox2.Text)) - TextBox2.GetLineFromCharIndex(0) + 1).ToString("N0")
             End If
 
             ' With empty text the link is hidden and Label3 shows a plain "0" in its place.
@@ -103,7 +103,7 @@ Partial Public Class Form1
         Else
 
             For i = Len(SaveFileDialog1.FileName) To 1 Step -1
-                If Strings.Right(Strings.Left(SaveFileDialog1.FileName, i), 1) = "\" Then
+                If Strings.Right(Strings.Left(SaveFileDialog1.FileName, i), 1) = IO.Path.DirectorySeparatorChar Then
                     Path = Strings.Left(SaveFileDialog1.FileName, i)
                     Exit For
                 End If
@@ -152,11 +152,11 @@ Partial Public Class Form1
                 Form3.Text = "Eigenschaften"
                 Form3.Label1.Text = "Dateiname" + ":" + vbCrLf + vbCrLf + "Pfad" + ":" + vbCrLf + vbCrLf + "Größe" + ":" + vbCr + "Zeilen:"
                 Form3.Label2.Text = fN + vbCrLf + vbCrLf + pA + vbCrLf + vbCrLf + Len(TextBox1.Text).ToString("N0")
-                Form3.Label2.Text = Form3.Label2.Text + " Bytes" + vbCrLf + (TextBox1.GetLineFromCharIndex(Len(TextBox1.Text)) + 1).ToString("N0")
+                Form3.Label2.Text = Form3.Label2.Text + " Bytes" + vbCrLf + (TextBox1.GetLineFromCharIndex(Len(TextBox1.Text)) - TextBox1.GetLineFromCharIndex(0) + 1).ToString("N0")
             Else
                 Form3.Label1.Text = "File name" + ":" + vbCrLf + vbCrLf + "Path" + ":" + vbCrLf + vbCrLf + "Size" + ":" + vbCrLf + "Lines" + ":"
                 Form3.Label2.Text = fN + vbCrLf + vbCrLf + pA + vbCrLf + vbCrLf + Len(TextBox1.Text).ToString("N0")
-                Form3.Label2.Text = Form3.Label2.Text + " bytes" + vbCrLf + (TextBox1.GetLineFromCharIndex(Len(TextBox1.Text)) + 1).ToString("N0")
+                Form3.Label2.Text = Form3.Label2.Text + " bytes" + vbCrLf + (TextBox1.GetLineFromCharIndex(Len(TextBox1.Text)) - TextBox1.GetLineFromCharIndex(0) + 1).ToString("N0")
             End If
 
             If Len(TextBox1.Text) = 0 Then

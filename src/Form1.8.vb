@@ -163,10 +163,10 @@ Partial Public Class Form1
         Me.Cursor = Cursors.WaitCursor
         Dim fd As String = ""
         If Form2.FocusOn.Text = "1" Then
-            ' Scans backward for the last backslash, so fd keeps the trailing separator. For
+            ' Scans backward for the last path separator, so fd keeps the trailing separator. For
             ' example, "C:\Docs\a.txt" becomes "C:\Docs\".
             For i = Len(OpenFileDialog2.FileName) To 1 Step -1
-                If Microsoft.VisualBasic.Right(Microsoft.VisualBasic.Left(OpenFileDialog2.FileName, i), 1) = "\" Then
+                If Microsoft.VisualBasic.Right(Microsoft.VisualBasic.Left(OpenFileDialog2.FileName, i), 1) = IO.Path.DirectorySeparatorChar Then
                     fd = Microsoft.VisualBasic.Left(OpenFileDialog2.FileName, i)
                     Exit For
                 End If
@@ -178,7 +178,7 @@ Partial Public Class Form1
                 Exit Sub
             End If
             For i = Len(OpenFileDialog1.FileName) To 1 Step -1
-                If Microsoft.VisualBasic.Right(Microsoft.VisualBasic.Left(OpenFileDialog1.FileName, i), 1) = "\" Then
+                If Microsoft.VisualBasic.Right(Microsoft.VisualBasic.Left(OpenFileDialog1.FileName, i), 1) = IO.Path.DirectorySeparatorChar Then
                     fd = Microsoft.VisualBasic.Left(OpenFileDialog1.FileName, i)
                     Exit For
                 End If

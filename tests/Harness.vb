@@ -145,6 +145,71 @@ Module Harness
         F1.TextBox1.Select(selStart, selLength)
     End Sub
 
+    ''' <summary>Opens the menus down to the last item as a user does and clicks that item.</summary>
+    Sub Menu(ParamArray path As ToolStripMenuItem())
+        For i = 0 To path.Length - 2
+            path(i).ShowDropDown()
+        Next
+        path(path.Length - 1).PerformClick()
+        If path.Length > 1 Then path(0).HideDropDown()
+        Pump(20)
+    End Sub
+
+    ''' <summary>Answers a file dialog: the file name typed, the filter chosen, then Open or Save.</summary>
+    Sub AnswerFile(title As String, fileName As String, Optional filterIndex As Integer = 0)
+        Answer(title, Sub(f)
+                          Dim boxes = FindAll(Of ComboBox)(f).Where(Function(c) c.Parent Is f AndAlso c.GetType() Is GetType(ComboBox)).OrderBy(Function(c) c.Top).ToList()
+                          If filterIndex > 0 Then boxes(1).SelectedIndex = filterIndex - 1
+                          boxes(0).Text = fileName
+                          Dim ok = FindAll(Of Button)(f).First(Function(b) b.Visible AndAlso (b.Text = "Open" OrElse b.Text = "Save"))
+                          ok.PerformClick()
+                      End Sub)
+    End Sub
+
+    ''' <summary>A file in the test's home folder, written with the given bytes or text.</summary>
+    Function MakeFile(name As String, content As Object) As String
+        Dim p = Path.Combine(Home, name)
+        If TypeOf content Is Byte() Then File.WriteAllBytes(p, content) Else File.WriteAllText(p, content)
+        Return p
+    End Function
+
+    Function Latin1(text As String) As Byte()
+        Return System.Text.Encoding.GetEncoding(1252).GetBytes(text)
+    End Function
+
+    ''' <summary>The program closed and started again: its forms forgotten, its settings kept.</summary>
+    Sub Restart()
+        F1.Close()
+        Pump(50)
+        With Editor.My.MyProject.Forms
+            .Form1 = Nothing
+            .Form2 = Nothing
+            .Form4 = Nothing
+            .Form18 = Nothing
+        End With
+        StartAgain()
+    End Sub
+
+    ''' <summary>The status line of the main text, as the status bar shows it.</summary>
+    Function Status() As String
+        F1.updateStatus()
+        Return F1.statusLabel.Text
+    End Function
+
+    ''' <summary>The calls made to the explorer.exe stand-in so far.</summary>
+    Function ExplorerLog() As String
+        Dim p = Path.Combine(Home, "explorer.log")
+        Return If(File.Exists(p), File.ReadAllText(p), "")
+    End Function
+
+    ''' <summary>How many visible X windows, of any process, have a title that matches pattern.</summary>
+    Function WindowCount(pattern As String) As Integer
+        Dim p = Process.Start(New ProcessStartInfo("xdotool", "search --onlyvisible --name """ & pattern & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim ids = p.StandardOutput.ReadToEnd()
+        p.WaitForExit()
+        Return ids.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Length
+    End Function
+
     Sub Finish()
         Pump(100)
         If answers.Count > 0 Then Errors.Add("dialogs announced but not shown: " & String.Join(", ", answers.Select(Function(a) a.Key)))

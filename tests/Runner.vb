@@ -41,27 +41,28 @@ Module Runner
         Dim home = Path.Combine(Path.GetTempPath(), "editor-test-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(Path.Combine(home, "Desktop"))
         Directory.CreateDirectory(Path.Combine(home, "Documents"))
-        Dim psi As New ProcessStartInfo("mono", """" & GetType(Runner).Assembly.Location & """") With {
-            .UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True, .WorkingDirectory = home}
+        ' Output goes to a file: programs that the test starts keep it open after the test ends.
+        Dim log = Path.Combine(home, "test.log")
+        Dim psi As New ProcessStartInfo("sh", "-c 'exec mono """ & GetType(Runner).Assembly.Location & """ >""" & log & """ 2>&1'") With {
+            .UseShellExecute = False, .WorkingDirectory = home}
         psi.EnvironmentVariables("HOME") = home
+        psi.EnvironmentVariables("TMPDIR") = home
         psi.EnvironmentVariables("EDITOR_TEST") = t.Name
         For Each v In {"LC_ALL", "LANGUAGE", "http_proxy"}
             psi.EnvironmentVariables.Remove(v)
         Next
         psi.EnvironmentVariables("LANG") = "en_GB.ISO-8859-1"
         Dim p = Process.Start(psi)
-        Dim err = p.StandardError.ReadToEndAsync()
-        Dim out = p.StandardOutput.ReadToEndAsync()
         Dim ok = p.WaitForExit(180000)
         If Not ok Then p.Kill() : p.WaitForExit()
-        output = out.Result & err.Result & If(ok, "", "timed out" & vbLf)
-        ' Processes that the test started (new windows, /cancel_setup) end with it.
-        Process.Start("pkill", "-f """ & Path.GetDirectoryName(GetType(Runner).Assembly.Location) & "/Editor.exe""").WaitForExit()
+        Process.Start("pkill", "-f """ & Path.GetDirectoryName(GetType(Runner).Assembly.Location) & "[/\\]Editor.exe""").WaitForExit()
+        output = File.ReadAllText(log) & If(ok, "", "timed out" & vbLf)
+        ok = ok AndAlso p.ExitCode = 0
         Try
             Directory.Delete(home, True)
         Catch
         End Try
-        Return ok AndAlso p.ExitCode = 0
+        Return ok
     End Function
 
     Function RunOne(name As String) As Integer
