@@ -39,7 +39,7 @@ Partial Class Form1
     Friend WithEvents statusLabel2 As System.Windows.Forms.Label
     Friend WithEvents fileLabel2 As System.Windows.Forms.Label
     Friend WithEvents mainContainer2 As System.Windows.Forms.Panel
-    Friend WithEvents TextBox2 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox2 As Global.Editor.EditorTextBox
     Friend WithEvents rightLimiter2 As System.Windows.Forms.PictureBox
     Friend WithEvents leftLimiter2 As System.Windows.Forms.PictureBox
     Friend WithEvents ShowSecondFileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

@@ -83,11 +83,11 @@ Partial Public Class Form1
                 ' Len counts the characters in the text box, and the line count is the line of the
                 ' last character index plus one, so empty text shows 1 line.
                 Form3.Label2.Text = fN + vbCrLf + vbCrLf + pA + vbCrLf + vbCrLf + Len(TextBox2.Text).ToString("N0")
-                Form3.Label2.Text = Form3.Label2.Text + " Bytes" + vbCrLf + (TextBox2.GetLineFromCharIndex(Len(TextBox2.Text)) - TextBox2.GetLineFromCharIndex(0) + 1).ToString("N0")
+                Form3.Label2.Text = Form3.Label2.Text + " Bytes" + vbCrLf + (TextBox2.GetLineFromCharIndex(Len(TextBox2.Text)) + 1).ToString("N0")
             Else
                 Form3.Label1.Text = "File name" + ":" + vbCrLf + vbCrLf + "Path" + ":" + vbCrLf + vbCrLf + "Size" + ":" + vbCrLf + "Lines" + ":"
                 Form3.Label2.Text = fN + vbCrLf + vbCrLf + pA + vbCrLf + vbCrLf + Len(TextBox2.Text).ToString("N0")
-                Form3.Label2.Text = Form3.Label2.Text + " bytes" + vbCrLf + (TextBox2.GetLineFromCharIndex(Len(TextBox2.Text)) - TextBox2.GetLineFromCharIndex(0) + 1).ToString("N0")
+                Form3.Label2.Text = Form3.Label2.Text + " bytes" + vbCrLf + (TextBox2.GetLineFromCharIndex(Len(TextBox2.Text)) + 1).ToString("N0")
             End If
 
             ' With empty text the link is hidden and Label3 shows a plain "0" in its place.
@@ -152,11 +152,11 @@ Partial Public Class Form1
                 Form3.Text = "Eigenschaften"
                 Form3.Label1.Text = "Dateiname" + ":" + vbCrLf + vbCrLf + "Pfad" + ":" + vbCrLf + vbCrLf + "Größe" + ":" + vbCr + "Zeilen:"
                 Form3.Label2.Text = fN + vbCrLf + vbCrLf + pA + vbCrLf + vbCrLf + Len(TextBox1.Text).ToString("N0")
-                Form3.Label2.Text = Form3.Label2.Text + " Bytes" + vbCrLf + (TextBox1.GetLineFromCharIndex(Len(TextBox1.Text)) - TextBox1.GetLineFromCharIndex(0) + 1).ToString("N0")
+                Form3.Label2.Text = Form3.Label2.Text + " Bytes" + vbCrLf + (TextBox1.GetLineFromCharIndex(Len(TextBox1.Text)) + 1).ToString("N0")
             Else
                 Form3.Label1.Text = "File name" + ":" + vbCrLf + vbCrLf + "Path" + ":" + vbCrLf + vbCrLf + "Size" + ":" + vbCrLf + "Lines" + ":"
                 Form3.Label2.Text = fN + vbCrLf + vbCrLf + pA + vbCrLf + vbCrLf + Len(TextBox1.Text).ToString("N0")
-                Form3.Label2.Text = Form3.Label2.Text + " bytes" + vbCrLf + (TextBox1.GetLineFromCharIndex(Len(TextBox1.Text)) - TextBox1.GetLineFromCharIndex(0) + 1).ToString("N0")
+                Form3.Label2.Text = Form3.Label2.Text + " bytes" + vbCrLf + (TextBox1.GetLineFromCharIndex(Len(TextBox1.Text)) + 1).ToString("N0")
             End If
 
             If Len(TextBox1.Text) = 0 Then

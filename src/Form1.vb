@@ -33,7 +33,7 @@ Partial Public Class Form1
     ''' TextBox1 and TextBox2 each come with their own status bar, labels, container, limiters and
     ''' divider. A change to one set usually needs the matching change to the other.
     ''' </summary>
-    Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
+    Friend WithEvents TextBox1 As Global.Editor.EditorTextBox
     Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
     Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
     Friend WithEvents CutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

@@ -25,7 +25,7 @@ Partial Class Form2
         Me.limitPageWidth_Measure = New System.Windows.Forms.PictureBox()
         Me.Lang = New System.Windows.Forms.Label()
         Me.leftMargin = New System.Windows.Forms.PictureBox()
-        Me.workCopy = New System.Windows.Forms.TextBox()
+        Me.workCopy = New Global.Editor.EditorTextBox()
         Me.lastTerm1 = New System.Windows.Forms.Label()
         Me.lastTerm2 = New System.Windows.Forms.Label()
         Me.lastTerm3 = New System.Windows.Forms.Label()
@@ -33,7 +33,7 @@ Partial Class Form2
         Me.paddingIcon = New System.Windows.Forms.Panel()
         Me.paddingNoIcon = New System.Windows.Forms.Panel()
         Me.LastCase = New System.Windows.Forms.Label()
-        Me.pgBrkPrint = New System.Windows.Forms.TextBox()
+        Me.pgBrkPrint = New Global.Editor.EditorTextBox()
         Me.dnShortener = New System.Windows.Forms.Label()
         Me.FocusOn = New System.Windows.Forms.Label()
         Me.dnShortener2 = New System.Windows.Forms.Label()
@@ -226,7 +226,7 @@ Partial Class Form2
     Friend WithEvents limitPageWidth_Measure As PictureBox
     Friend WithEvents Lang As Label
     Friend WithEvents leftMargin As PictureBox
-    Friend WithEvents workCopy As TextBox
+    Friend WithEvents workCopy As Global.Editor.EditorTextBox
     Friend WithEvents lastTerm1 As Label
     Friend WithEvents lastTerm2 As Label
     Friend WithEvents lastTerm3 As Label
@@ -234,7 +234,7 @@ Partial Class Form2
     Friend WithEvents paddingIcon As Panel
     Friend WithEvents paddingNoIcon As Panel
     Friend WithEvents LastCase As Label
-    Friend WithEvents pgBrkPrint As TextBox
+    Friend WithEvents pgBrkPrint As Global.Editor.EditorTextBox
     Friend WithEvents dnShortener As Label
     Friend WithEvents FocusOn As Label
     Friend WithEvents dnShortener2 As Label

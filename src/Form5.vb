@@ -22,7 +22,7 @@ Public Class Form5
             Form2.LastCase.Text = "0"
         End If
 
-        Dim box As TextBox = Form1.TextBox1
+        Dim box As EditorTextBox = Form1.TextBox1
         If Form2.FocusOn.Text = "1" Then box = Form1.TextBox2
         Dim ueberlauf = 0
         ' InStr is one-based, so this is the first character after the current selection.

@@ -210,6 +210,15 @@ Module Harness
         Return ids.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Length
     End Function
 
+    ''' <summary>Clicks into a control and types keys there with xdotool, as a user does.</summary>
+    Sub TypeInto(c As Control, keys As String)
+        Dim p = c.PointToScreen(New Point(c.Width \ 2, c.Height \ 2))
+        Process.Start("xdotool", "mousemove " & p.X & " " & p.Y & " click 1").WaitForExit()
+        Pump(200)
+        Process.Start("xdotool", keys).WaitForExit()
+        Pump(300)
+    End Sub
+
     Sub Finish()
         Pump(100)
         If answers.Count > 0 Then Errors.Add("dialogs announced but not shown: " & String.Join(", ", answers.Select(Function(a) a.Key)))

@@ -1,0 +1,67 @@
+''' <summary>
+''' The text box of the two panes and of the work copies in Form2. It keeps the behaviour of the
+''' Windows text box that the code relies on where Mono's text box differs: SelectionLength counts
+''' the selected characters, setting SelectionStart keeps the length of the selection, line
+''' numbers count from 0, a change made by code clears the undo buffer, and Enter inserts CR LF.
+''' </summary>
+Public Class EditorTextBox
+    Inherits TextBox
+
+    Public Overrides Property SelectionLength As Integer
+        Get
+            Return SelectedText.Length
+        End Get
+        Set(value As Integer)
+            If value < 0 Then Throw New ArgumentOutOfRangeException("SelectionLength")
+            SetSelection(MyBase.SelectionStart, value)
+        End Set
+    End Property
+
+    Public Shadows Property SelectionStart As Integer
+        Get
+            Return MyBase.SelectionStart
+        End Get
+        Set(value As Integer)
+            SetSelection(value, Math.Min(SelectionLength, Math.Max(0, TextLength - value)))
+        End Set
+    End Property
+
+    ' Mono selects the right range only from a collapsed selection.
+    Private Sub SetSelection(start As Integer, length As Integer)
+        MyBase.SelectionLength = 0
+        MyBase.SelectionStart = start
+        MyBase.SelectionLength = length
+    End Sub
+
+    Public Shadows Function GetLineFromCharIndex(index As Integer) As Integer
+        Return MyBase.GetLineFromCharIndex(index) - MyBase.GetLineFromCharIndex(0)
+    End Function
+
+    Public Overrides Property Text As String
+        Get
+            Return MyBase.Text
+        End Get
+        Set(value As String)
+            MyBase.Text = value
+            ClearUndo()
+        End Set
+    End Property
+
+    Public Overrides Property SelectedText As String
+        Get
+            Return MyBase.SelectedText
+        End Get
+        Set(value As String)
+            MyBase.SelectedText = value
+            ClearUndo()
+        End Set
+    End Property
+
+    Protected Overrides Sub OnKeyPress(e As KeyPressEventArgs)
+        MyBase.OnKeyPress(e)
+        If e.KeyChar = vbCr AndAlso Not e.Handled Then
+            MyBase.SelectedText = vbCrLf
+            e.Handled = True
+        End If
+    End Sub
+End Class
