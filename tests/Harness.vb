@@ -90,20 +90,29 @@ Module Harness
         b.PerformClick()
     End Sub
 
+    ''' <summary>
+    ''' Runs the program's message loop for ms milliseconds. Mono's DoEvents leaves out the key
+    ''' handling of a running loop (shortcut keys, Esc for CancelButton), so a real loop runs.
+    ''' </summary>
     Sub Pump(ms As Integer)
-        Dim until = DateTime.Now.AddMilliseconds(ms)
-        Do While DateTime.Now < until
-            Application.DoEvents()
-            Thread.Sleep(5)
-        Loop
+        Dim ctx As New ApplicationContext()
+        Dim t As New System.Windows.Forms.Timer With {.Interval = Math.Max(1, ms)}
+        ' Ending the loop while a dialog's own loop runs inside it would end that one instead.
+        AddHandler t.Tick, Sub()
+                               If Application.OpenForms.Cast(Of Form)().Any(Function(f) f.Modal AndAlso f.Visible) Then Return
+                               t.Stop()
+                               ctx.ExitThread()
+                           End Sub
+        t.Start()
+        Application.Run(ctx)
+        t.Dispose()
     End Sub
 
     Sub WaitFor(what As String, cond As Func(Of Boolean), Optional seconds As Integer = 20)
         Dim until = DateTime.Now.AddSeconds(seconds)
         Do Until cond()
             If DateTime.Now > until Then Throw New Exception("timed out waiting for " & what)
-            Application.DoEvents()
-            Thread.Sleep(5)
+            Pump(10)
         Loop
     End Sub
 
