@@ -281,10 +281,6 @@ Partial Public Class Form1
             realText = realText.Replace(vbCrLf + vbCrLf, vbCrLf)
         Next i
 
-        If Strings.Left(realText, 2) = vbCrLf Then
-            realText = Strings.Right(realText, Len(realText) - 2)
-        End If
-
         ' The CRLF and marker add 19 characters, which the final Left(..., Len - 19) trims again.
         ' The CRLF ensures the last real line is followed by a break, so the loop below also
         ' indents it.
@@ -498,6 +494,12 @@ addTabs:
         realText = realText.Replace(vbLf + vbLf, vbCrLf + vbCrLf)
         realText = realText.Replace(vbCr + vbCr, vbCrLf + vbCrLf)
         realText = realText.Replace(vbCrLf + vbCrLf, vbCrLf)
+
+        ' The loop reads each line that follows a CRLF, so a leading CRLF is dropped only now, after
+        ' the first line has been read too.
+        If Strings.Left(realText, 2) = vbCrLf Then
+            realText = Strings.Right(realText, Len(realText) - 2)
+        End If
 
         TextBox1.Text = Strings.Left(realText, Len(realText) - 19)
         notNow = 0

@@ -263,7 +263,7 @@ Public Class Form19
         Form1.TextBox1.SelectedText = sender.text
     End Sub
 
-    Private Sub l5r2_Click(sender As Object, e As EventArgs) Handles l5r2.Click
+    Private Sub l5r2_Click(sender As Object, e As EventArgs) Handles l5r2.Click, l5r3.Click
         On Error Resume Next
         If createUndoNow = 1 Then
             createUndoNow = 0

@@ -52,7 +52,8 @@ Module Harness
     Private Sub watch_Tick(sender As Object, e As EventArgs) Handles watch.Tick
         seen.RemoveWhere(Function(f) f.IsDisposed OrElse Not f.Visible)
         For Each f In Application.OpenForms.Cast(Of Form)().ToList()
-            If Not f.Modal OrElse Not f.Visible OrElse seen.Contains(f) Then Continue For
+            ' The "Please wait" dialog of the first-letter commands closes itself.
+            If Not f.Modal OrElse Not f.Visible OrElse seen.Contains(f) OrElse TypeOf f Is Editor.Form14 Then Continue For
             seen.Add(f)
             Dim text = MessageText(f)
             Messages.Add(f.Text & "|" & text)
