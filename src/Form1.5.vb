@@ -139,7 +139,9 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub Form1_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+    ' Mono raises no Resize when a minimised window is restored, only Activated, which therefore
+    ' also lays the window out and brings the hidden dialogs back.
+    Private Sub Form1_Resize(sender As Object, e As EventArgs) Handles Me.Resize, Me.Activated
         On Error Resume Next
         If Me.WindowState = FormWindowState.Minimized Then
             ' Open dialogs are hidden rather than closed, so their flags stay 1. Resizing is

@@ -64,7 +64,14 @@ Module Harness
             Else
                 Dim a = answers.Dequeue()
                 If Not f.Text.Contains(a.Key) Then Errors.Add("expected dialog '" & a.Key & "' but got '" & f.Text & "' " & text)
-                f.BeginInvoke(New Action(Sub() a.Value.Invoke(f)))
+                f.BeginInvoke(New Action(Sub()
+                                             Try
+                                                 a.Value.Invoke(f)
+                                             Catch ex As Exception
+                                                 Errors.Add("while answering '" & f.Text & "': " & ex.Message)
+                                                 f.Close()
+                                             End Try
+                                         End Sub))
             End If
         Next
     End Sub
@@ -227,6 +234,12 @@ Module Harness
         Pump(200)
         Process.Start("xdotool", keys).WaitForExit()
         Pump(300)
+    End Sub
+
+    ''' <summary>Presses keys with the pointer over a dialog, from within its own loop.</summary>
+    Sub PressIn(f As Form, keys As String)
+        Dim p = f.PointToScreen(New Point(f.Width \ 2, 5))
+        Process.Start("xdotool", "mousemove " & p.X & " " & p.Y & " key " & keys).WaitForExit()
     End Sub
 
     Sub Finish()

@@ -56,6 +56,7 @@ Module Runner
         Dim ok = p.WaitForExit(180000)
         If Not ok Then p.Kill() : p.WaitForExit()
         Process.Start("pkill", "-f """ & Path.GetDirectoryName(GetType(Runner).Assembly.Location) & "[/\\]Editor.exe""").WaitForExit()
+        Process.Start("pkill", "-f ""openbox --sm-disable""").WaitForExit()
         output = File.ReadAllText(log) & If(ok, "", "timed out" & vbLf)
         ok = ok AndAlso p.ExitCode = 0
         Try
