@@ -74,13 +74,14 @@ Partial Public Class Form1
 
         End If
 
-        Dim userDir As String = ""
+        Dim userDir As String = CurDir() & "\"
 
         Dim i As Integer
 
         ' Walks back to the last backslash to get the parent of the Documents folder, with its
         ' trailing slash. For example, "C:\Users\Name\Documents" gives "C:\Users\Name\". If there
-        ' is no backslash, userDir stays "".
+        ' is no backslash (Mono), userDir stays the current folder, the one that the licence
+        ' dialog's relative path created the start menu folder in.
         For i = Len(My.Computer.FileSystem.SpecialDirectories.MyDocuments) To 1 Step -1
 
             If VB.Right(VB.Left(My.Computer.FileSystem.SpecialDirectories.MyDocuments, i), 1) = "\" Then

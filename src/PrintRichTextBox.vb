@@ -26,20 +26,33 @@ Public Class PrintRichTextBox
         printText = Text
         printFont = SelectionFont
         If printFont Is Nothing Then printFont = Font
-        printFormat = New StringFormat(StringFormatFlags.LineLimit)
+        printFormat = New StringFormat()
         If SelectionAlignment = HorizontalAlignment.Center Then printFormat.Alignment = StringAlignment.Center
         printPos = 0
         document.Print()
     End Sub
 
     Private Sub document_PrintPage(sender As Object, e As PrintPageEventArgs) Handles document.PrintPage
-        Dim rest As String = printText.Substring(printPos)
-        Dim fitted, lines As Integer
-        e.Graphics.MeasureString(rest, printFont, e.MarginBounds.Size, printFormat, fitted, lines)
-        ' A line that fits nowhere is printed cut off rather than holding up the job.
-        If fitted = 0 Then fitted = rest.Length
-        e.Graphics.DrawString(rest.Substring(0, fitted), printFont, Brushes.Black, e.MarginBounds, printFormat)
-        printPos += fitted
+        ' The page is drawn in points, the unit in which Mono draws on a printer whatever PageUnit
+        ' says; the margin bounds, in hundredths of an inch, are converted.
+        e.Graphics.PageUnit = GraphicsUnit.Point
+        Dim area As New RectangleF(e.MarginBounds.X * 0.72F, e.MarginBounds.Y * 0.72F, e.MarginBounds.Width * 0.72F, e.MarginBounds.Height * 0.72F)
+        Dim lineHeight = printFont.GetHeight(e.Graphics)
+        Dim top = area.Top
+        Do While printPos < printText.Length AndAlso top + lineHeight <= area.Bottom
+            Dim lineEnd = printText.IndexOf(vbCrLf, printPos, StringComparison.Ordinal)
+            If lineEnd < 0 Then lineEnd = printText.Length
+            Dim part = printText.Substring(printPos, lineEnd - printPos)
+            ' Of a line longer than the margins allow, what fits on one printed line comes now.
+            Dim line As New RectangleF(area.Left, top, area.Width, lineHeight)
+            Dim fitted, lines As Integer
+            e.Graphics.MeasureString(part, printFont, line.Size, printFormat, fitted, lines)
+            If fitted = 0 Then fitted = Math.Min(1, part.Length)
+            e.Graphics.DrawString(part.Substring(0, fitted), printFont, Brushes.Black, line, printFormat)
+            printPos += fitted
+            If printPos = lineEnd Then printPos += 2
+            top += lineHeight
+        Loop
         e.HasMorePages = printPos < printText.Length
     End Sub
 End Class

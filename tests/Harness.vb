@@ -220,8 +220,8 @@ Module Harness
     End Function
 
     ''' <summary>How many visible X windows, of any process, have a title that matches pattern.</summary>
-    Function WindowCount(pattern As String) As Integer
-        Dim p = Process.Start(New ProcessStartInfo("xdotool", "search --onlyvisible --name """ & pattern & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+    Function WindowCount(pattern As String, Optional depth As String = "") As Integer
+        Dim p = Process.Start(New ProcessStartInfo("xdotool", "search --onlyvisible " & depth & " --name """ & pattern & """") With {.UseShellExecute = False, .RedirectStandardOutput = True})
         Dim ids = p.StandardOutput.ReadToEnd()
         p.WaitForExit()
         Return ids.Split({vbLf}, StringSplitOptions.RemoveEmptyEntries).Length
@@ -240,6 +240,26 @@ Module Harness
     Sub PressIn(f As Form, keys As String)
         Dim p = f.PointToScreen(New Point(f.Width \ 2, 5))
         Process.Start("xdotool", "mousemove " & p.X & " " & p.Y & " key " & keys).WaitForExit()
+    End Sub
+
+    ''' <summary>Starts Editor.exe as a process, as Shell or a shortcut does, in the test's folder.</summary>
+    Function StartProgram(args As String) As Process
+        Return Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(AppDir, "Editor.exe") & """ " & args) With {.UseShellExecute = False, .WorkingDirectory = Home})
+    End Function
+
+    ''' <summary>Waits until the settings this process wrote are on disk, where other processes read them.</summary>
+    Sub SettingsOnDisk(section As String, key As String)
+        Dim p = Path.Combine(Home, ".mono", "registry", "CurrentUser", "software", "vb and vba program settings", "selrino text file editor gen1", section.ToLower(), "values.xml")
+        WaitFor("the settings on disk", Function() File.Exists(p) AndAlso File.ReadAllText(p).Contains(key))
+    End Sub
+
+    ''' <summary>Waits for a visible window of another process whose title matches pattern, then presses keys in it.</summary>
+    Sub PressInWindow(pattern As String, keys As String)
+        Dim p = Process.Start("timeout", "60 xdotool search --sync --onlyvisible --maxdepth 1 --name """ & pattern & """ mousemove --window %1 40 10")
+        WaitFor("a window '" & pattern & "'", Function() p.HasExited, 70)
+        Check(p.ExitCode = 0, "window '" & pattern & "' found")
+        Pump(300)
+        Process.Start("xdotool", "key " & keys).WaitForExit()
     End Sub
 
     Sub Finish()
