@@ -59,7 +59,7 @@ Public Class EditorTextBox
 
     Protected Overrides Sub OnKeyPress(e As KeyPressEventArgs)
         MyBase.OnKeyPress(e)
-        If e.KeyChar = vbCr AndAlso Not e.Handled Then
+        If e.KeyChar = vbCr AndAlso Not e.Handled AndAlso Not [ReadOnly] Then
             MyBase.SelectedText = vbCrLf
             e.Handled = True
         End If

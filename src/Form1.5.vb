@@ -182,9 +182,9 @@ Partial Public Class Form1
         If Form2.Lang.Text = "1" Then
             ' Positions are 1-based and the total counts one slot past the last character. Empty
             ' text shows "Pos 1/1", and a caret after "hello" shows "Pos 6/6".
-            prt1 = prt1 & "Zeile " & (TextBox1.GetLineFromCharIndex(TextBox1.SelectionStart) - TextBox1.GetLineFromCharIndex(0) + 1).ToString & "  Pos " & (TextBox1.SelectionStart + 1).ToString & "/" & (Len(TextBox1.Text) + 1).ToString & prt2
+            prt1 = prt1 & "Zeile " & (TextBox1.GetLineFromCharIndex(TextBox1.SelectionStart) + 1).ToString & "  Pos " & (TextBox1.SelectionStart + 1).ToString & "/" & (Len(TextBox1.Text) + 1).ToString & prt2
         Else
-            prt1 = prt1 & "Line " & (TextBox1.GetLineFromCharIndex(TextBox1.SelectionStart) - TextBox1.GetLineFromCharIndex(0) + 1).ToString & "  Pos " & (TextBox1.SelectionStart + 1).ToString & "/" & (Len(TextBox1.Text) + 1).ToString & prt2
+            prt1 = prt1 & "Line " & (TextBox1.GetLineFromCharIndex(TextBox1.SelectionStart) + 1).ToString & "  Pos " & (TextBox1.SelectionStart + 1).ToString & "/" & (Len(TextBox1.Text) + 1).ToString & prt2
         End If
         statusLabel.Text = prt1
     End Sub
@@ -198,9 +198,9 @@ Partial Public Class Form1
         If My.Computer.Keyboard.NumLock Then prt1 = prt1 & "NUM "
         If Len(prt1) > 0 Then prt1 = prt1 & " "
         If Form2.Lang.Text = "1" Then
-            prt1 = prt1 & "Zeile " & (TextBox2.GetLineFromCharIndex(TextBox2.SelectionStart) - TextBox2.GetLineFromCharIndex(0) + 1).ToString & "  Pos " & (TextBox2.SelectionStart + 1).ToString & "/" & (Len(TextBox2.Text) + 1).ToString
+            prt1 = prt1 & "Zeile " & (TextBox2.GetLineFromCharIndex(TextBox2.SelectionStart) + 1).ToString & "  Pos " & (TextBox2.SelectionStart + 1).ToString & "/" & (Len(TextBox2.Text) + 1).ToString
         Else
-            prt1 = prt1 & "Line " & (TextBox2.GetLineFromCharIndex(TextBox2.SelectionStart) - TextBox2.GetLineFromCharIndex(0) + 1).ToString & "  Pos " & (TextBox2.SelectionStart + 1).ToString & "/" & (Len(TextBox2.Text) + 1).ToString
+            prt1 = prt1 & "Line " & (TextBox2.GetLineFromCharIndex(TextBox2.SelectionStart) + 1).ToString & "  Pos " & (TextBox2.SelectionStart + 1).ToString & "/" & (Len(TextBox2.Text) + 1).ToString
         End If
         statusLabel2.Text = prt1
     End Sub

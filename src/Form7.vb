@@ -47,7 +47,7 @@ Public Class Form7
                     ' Finds the first character index lying on the requested line. If the text has
                     ' fewer lines, the loop ends and the caret goes to the end of the text.
                     For i = 1 To Len(Form1.TextBox2.Text)
-                        If Form1.TextBox2.GetLineFromCharIndex(i) - Form1.TextBox2.GetLineFromCharIndex(0) + 1 = CLng(TextBox1.Text) Then
+                        If Form1.TextBox2.GetLineFromCharIndex(i) + 1 = CLng(TextBox1.Text) Then
                             Form1.TextBox2.SelectionStart = i
                             ' Skips the end-of-text fallback once the line is found.
                             GoTo 10
@@ -56,7 +56,7 @@ Public Class Form7
                     Form1.TextBox2.SelectionStart = Len(Form1.TextBox2.Text)
                 Else
                     For i = 1 To Len(Form1.TextBox1.Text)
-                        If Form1.TextBox1.GetLineFromCharIndex(i) - Form1.TextBox1.GetLineFromCharIndex(0) + 1 = CLng(TextBox1.Text) Then
+                        If Form1.TextBox1.GetLineFromCharIndex(i) + 1 = CLng(TextBox1.Text) Then
                             Form1.TextBox1.SelectionStart = i
                             GoTo 10
                         End If

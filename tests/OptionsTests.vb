@@ -103,7 +103,21 @@ Module OptionsTests
         Finally
             server.Kill()
         End Try
-        Check(Setting("Boot", "Prot_0") <> "" AndAlso Setting("Boot", "Prot_1") <> "", "check times stored")
+        ' The hidden view: seven double-clicks on the picture show the stored check times.
+        Answer("Check for Updates", Sub(f)
+                                        Dim d = DirectCast(f, Editor.Form9)
+                                        Dim doubleClick = GetType(Control).GetMethod("OnDoubleClick", BindingFlags.Instance Or BindingFlags.NonPublic)
+                                        For i = 1 To 7
+                                            doubleClick.Invoke(d.PictureBox1, {EventArgs.Empty})
+                                        Next
+                                        d.Button1.PerformClick()
+                                    End Sub)
+        Answer("Prot_0", "OK")
+        Answer("Prot_1", "OK")
+        Menu(F1.CheckForUpdatesToolStripMenuItem)
+        Answered()
+        Dim today = DateTime.Now.ToLongDateString()
+        Check(Messages(Messages.Count - 2).StartsWith("Prot_0|" & today) AndAlso Messages.Last().StartsWith("Prot_1|" & today), "check times: " & Messages(Messages.Count - 2) & " / " & Messages.Last())
     End Sub
 
     <Test>
