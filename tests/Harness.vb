@@ -1,6 +1,5 @@
 Imports System.Diagnostics
 Imports System.Reflection
-Imports System.Threading
 
 ''' <summary>
 ''' Drives the program in this process: the Form1 default instance, its menus and controls, and
