@@ -228,10 +228,15 @@ Module Harness
 
     ''' <summary>Clicks into a control and types keys there with xdotool, as a user does.</summary>
     Sub TypeInto(c As Control, keys As String)
+        ClickAt(c)
+        Process.Start("xdotool", keys).WaitForExit()
+        Pump(300)
+    End Sub
+
+    ''' <summary>Clicks the middle of a control with xdotool, as a user does.</summary>
+    Sub ClickAt(c As Control)
         Dim p = c.PointToScreen(New Point(c.Width \ 2, c.Height \ 2))
         Process.Start("xdotool", "mousemove " & p.X & " " & p.Y & " click 1").WaitForExit()
-        Pump(200)
-        Process.Start("xdotool", keys).WaitForExit()
         Pump(300)
     End Sub
 

@@ -13,12 +13,6 @@ Module OptionsTests
         m.Invoke(l, {New LinkLabelLinkClickedEventArgs(l.Links(0))})
     End Sub
 
-    Sub ClickAt(c As Control)
-        Dim p = c.PointToScreen(New Point(c.Width \ 2, c.Height \ 2))
-        Process.Start("xdotool", "mousemove " & p.X & " " & p.Y & " click 1").WaitForExit()
-        Pump(300)
-    End Sub
-
     <Test>
     Sub J46_OptionsAreStoredAndApplied()
         StartEditor()
