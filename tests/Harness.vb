@@ -182,6 +182,13 @@ Module Harness
                       End Sub)
     End Sub
 
+    ''' <summary>Opens a file through File > Open, as a user does, and waits until it is open.</summary>
+    Sub OpenFile(fileName As String, Optional filterIndex As Integer = 0)
+        AnswerFile("Open", fileName, filterIndex)
+        Menu(F1.FileToolStripMenuItem, F1.OpenToolStripMenuItem)
+        Answered()
+    End Sub
+
     ''' <summary>A file in the test's home folder, written with the given bytes or text.</summary>
     Function MakeFile(name As String, content As Object) As String
         Dim p = Path.Combine(Home, name)
