@@ -106,7 +106,7 @@ Module Harness
         Dim t As New System.Windows.Forms.Timer With {.Interval = Math.Max(1, ms)}
         ' Ending the loop while a dialog's own loop runs inside it would end that one instead.
         AddHandler t.Tick, Sub()
-                               If Application.OpenForms.Cast(Of Form)().Any(Function(f) f.Modal AndAlso f.Visible) Then Return
+                               If Application.OpenForms.Cast(Of Form)().Any(Function(f) f.Modal AndAlso f.Visible) OrElse Not Innermost(ctx) Then Return
                                t.Stop()
                                ctx.ExitThread()
                            End Sub
@@ -114,6 +114,16 @@ Module Harness
         Application.Run(ctx)
         t.Dispose()
     End Sub
+
+    ''' <summary>
+    ''' Whether the loop of ctx is the innermost one: a dialog's loop is still ending after its
+    ''' window has gone, and Mono's ExitThread posts its quit only for the innermost loop.
+    ''' </summary>
+    Private Function Innermost(ctx As ApplicationContext) As Boolean
+        Dim thread = GetType(Application).GetNestedType("MWFThread", BindingFlags.NonPublic)
+        Dim current = thread.GetProperty("Current", BindingFlags.Static Or BindingFlags.Public Or BindingFlags.NonPublic).GetValue(Nothing)
+        Return thread.GetProperty("Context", BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic).GetValue(current) Is ctx
+    End Function
 
     Sub WaitFor(what As String, cond As Func(Of Boolean), Optional seconds As Integer = 20)
         Dim until = DateTime.Now.AddSeconds(seconds)
