@@ -77,11 +77,10 @@ Partial Public Class Form1
                 isUTF8 = 1
             Else
                 '#########   Start saving   #########
-                FileSystem.FileOpen(1, SaveFileDialog1.FileName, OpenMode.Output)
-                ' PrintLine adds a line break after the text, so a plain text file always ends
-                ' with a newline.
-                FileSystem.PrintLine(1, TextBox1.Text) ' Schreibt Inhalt der TextBox in Datei.
-                FileSystem.FileClose(1) ' Schließt die Datei.
+                Dim AnsiFileWrite As New StreamWriter(SaveFileDialog1.FileName, False, Encoding.Default)
+                ' A line break follows the text, so a plain text file always ends with a newline.
+                AnsiFileWrite.Write(TextBox1.Text & vbCrLf) ' Schreibt Inhalt der TextBox in Datei.
+                AnsiFileWrite.Close() ' Schließt die Datei.
                 If Err.Number > 0 Then
                     savingError = 1
                 End If

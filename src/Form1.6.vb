@@ -41,9 +41,9 @@ Partial Public Class Form1
             If Err.Number > 0 Then serr = 1
             isUTF8 = 1
         Else
-            FileSystem.FileOpen(1, SaveFileDialog1.FileName, OpenMode.Output)
-            FileSystem.Print(1, TextBox1.Text)
-            FileClose(1)
+            Dim ansiWriter As New StreamWriter(SaveFileDialog1.FileName, False, Encoding.Default)
+            ansiWriter.Write(TextBox1.Text)
+            ansiWriter.Close()
             If Err.Number > 0 Then serr = 1
             isUTF8 = 0
         End If

@@ -60,7 +60,7 @@ Module FileTests
     End Sub
 
     <Test>
-    Sub J09_SaveKeepsUtf8AndMakesABackup()
+    Sub J09_SaveKeepsUtf8OrTheCodePageAndMakesABackup()
         StartEditor()
         Answer("Options", Sub(f)
                               DirectCast(f, Editor.Form4).CheckBox5.Checked = True
@@ -77,10 +77,15 @@ Module FileTests
         Equal(&H6E, CInt(File.ReadAllBytes(p)(0)), "no byte order mark")
         Equal("alt", File.ReadAllText(p & ".bak"), "backup")
         Check(Not Status().Contains("*"), "unchanged after saving")
+        Dim a = MakeFile("a.txt", Latin1("alt"))
+        OpenFile(a, 1)
+        F1.TextBox1.Text = "äöü €"
+        Menu(F1.FileToolStripMenuItem, F1.SaveToolStripMenuItem)
+        Equal(BitConverter.ToString(Latin1("äöü €")), BitConverter.ToString(File.ReadAllBytes(a)), "saved in the default code page")
     End Sub
 
     <Test>
-    Sub J10_SaveAsWithTheUtf8Filter()
+    Sub J10_SaveAsWithTheUtf8AndTheCodePageFilter()
         StartEditor()
         SetText("Straße")
         Dim p = Path.Combine(Home, "out.txt")
@@ -89,6 +94,12 @@ Module FileTests
         Answered()
         Equal("Straße", Encoding.UTF8.GetString(File.ReadAllBytes(p)), "UTF-8 file")
         Equal("out.txt – SELRINO Text File Editor", F1.Text, "title")
+        SetText("äöü €")
+        Dim a = Path.Combine(Home, "ansi.txt")
+        AnswerFile("Save As", a, 1)
+        Menu(F1.FileToolStripMenuItem, F1.SaveAsToolStripMenuItem)
+        Answered()
+        Equal(BitConverter.ToString(Latin1("äöü €" & vbCrLf)), BitConverter.ToString(File.ReadAllBytes(a)), "code-page file")
     End Sub
 
     <Test>
