@@ -270,7 +270,7 @@ Partial Public Class Form1
             TextBox2.SelectionStart = 0
 10:
             ' char1 is the character at index i, and char2 is that character plus the next one.
-            ' The selection stops before a blank, a line feed, or a punctuation mark followed by a
+            ' The selection stops before a blank, a line break, or a punctuation mark followed by a
             ' space. For "Hi, you" with the caret at 1, the start is 0, the scan stops at i = 2,
             ' and "Hi" is selected.
             For i = TextBox2.SelectionStart To Len(TextBox2.Text) Step 1
@@ -278,7 +278,7 @@ Partial Public Class Form1
                 char2 = Strings.Right(Strings.Left(TextBox2.Text, i + 2), 2)
                 If char2 = ". " Or char2 = ": " Or char2 = "! " Or char2 = "? " _
                 Or char2 = "; " Or char2 = ", " _
-                Or char1 = " " Or char1 = vbLf Or char1 = vbTab Then
+                Or char1 = " " Or char1 = vbCr Or char1 = vbLf Or char1 = vbTab Then
                     TextBox2.SelectionLength = i - TextBox2.SelectionStart
                     GoTo 20
                 End If
@@ -321,7 +321,7 @@ Partial Public Class Form1
                 char2 = Strings.Right(Strings.Left(TextBox1.Text, i + 2), 2)
                 If char2 = ". " Or char2 = ": " Or char2 = "! " Or char2 = "? " _
                 Or char2 = "; " Or char2 = ", " _
-                Or char1 = " " Or char1 = vbLf Or char1 = vbTab Then
+                Or char1 = " " Or char1 = vbCr Or char1 = vbLf Or char1 = vbTab Then
                     TextBox1.SelectionLength = i - TextBox1.SelectionStart
                     GoTo 25
                 End If

@@ -297,8 +297,8 @@ Partial Public Class Form1
 
 5:
 
-        ' last2nd_U8 is 1 when the previous load took the UTF-8 branch, so a reload stays in UTF-8
-        ' even if the dialog filter is the ANSI entry.
+        ' last2nd_U8 is 1 when the last second file took the UTF-8 branch, so a reload stays in
+        ' UTF-8 even if the dialog filter is the ANSI entry.
         If OpenFileDialog2.FilterIndex = 2 Or helpFileReload = 1 Or last2nd_U8 = 1 Then
 
             ' Err is cleared first so that an earlier error under On Error Resume Next is not
@@ -324,7 +324,8 @@ Partial Public Class Form1
             ' Only the help files lose one leading CRLF.
             If OpenFileDialog2.FileName = My.Application.Info.DirectoryPath & "\Hilfe.txt" Or OpenFileDialog2.FileName = My.Application.Info.DirectoryPath & "\Help.txt" Then If Strings.Left(TextBox2.Text, 2) = Chr(13) & Chr(10) Then TextBox2.Text = Strings.Right(TextBox2.Text, Len(TextBox2.Text) - 2)
 
-            last2nd_U8 = 1
+            ' The help files leave it as it was, so Esc brings the last second file back in its encoding.
+            If OpenFileDialog2.FileName <> My.Application.Info.DirectoryPath & "\Hilfe.txt" And OpenFileDialog2.FileName <> My.Application.Info.DirectoryPath & "\Help.txt" Then last2nd_U8 = 1
 
         Else
 

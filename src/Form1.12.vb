@@ -196,6 +196,8 @@ Partial Public Class Form1
         TextBox1.SelectionStart = TextBox1.SelectionStart + TextBox1.SelectionLength
         lineLength = TextBox1.SelectionStart
         TextBox1.SelectionLength = 0
+        ' A last line without a line break gets one before its copy.
+        If Strings.Right(myTest, 1) <> vbLf Then myTest = vbCrLf & myTest : lineLength += 2
         ' The copied block is inserted right after the original block, and the caret is left at
         ' the start of the copy.
         TextBox1.SelectedText = myTest

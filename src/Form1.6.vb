@@ -306,6 +306,8 @@ Partial Public Class Form1
         ' Splitting on CR alone leaves the LF of each CRLF at the start of the next element; the
         ' loop strips it.
         ar = TextBox1.Text.Split(Chr(13))
+        ' A text that ends with a line break leaves an empty piece after it, which is no line.
+        If Strings.Right(TextBox1.Text, 2) = vbCrLf Then ReDim Preserve ar(ar.Length - 2)
         Dim ix As Integer
         For ix = 0 To ar.Length - 1
             ar(ix) = (ar(ix)).Replace(Chr(13), "")

@@ -14,6 +14,7 @@ Module AdvancedTests
         Equal("apple" & vbCrLf & "fig" & vbCrLf & "pear" & vbCrLf, F1.TextBox1.Text, "ascending")
         Menu(F1.EditToolStripMenuItem, F1.UndoToolStripMenuItem)
         Equal("pear" & vbCrLf & "apple" & vbCrLf & "fig", F1.TextBox1.Text, "undo")
+        SetText("pear" & vbCrLf & "apple" & vbCrLf & "fig" & vbCrLf)
         Answer("Sort", Sub(f)
                            Dim d = DirectCast(f, Editor.Form13)
                            Check(d.RadioButton1.Checked, "ascending is preset")
@@ -22,7 +23,7 @@ Module AdvancedTests
                        End Sub)
         Menu(F1.AdvancedToolStripMenuItem, F1.SortToolStripMenuItem)
         Answered()
-        Equal("pear" & vbCrLf & "fig" & vbCrLf & "apple" & vbCrLf, F1.TextBox1.Text, "descending")
+        Equal("pear" & vbCrLf & "fig" & vbCrLf & "apple" & vbCrLf, F1.TextBox1.Text, "descending, a closing line break adds no empty line")
     End Sub
 
     <Test>

@@ -104,6 +104,9 @@ Module EditTests
         Equal("big", F1.TextBox1.SelectedText, "word")
         Menu(F1.EditToolStripMenuItem, F1.StrgTToolStripMenuItem)
         Equal("hello big world" & vbCrLf, F1.TextBox1.SelectedText, "paragraph")
+        SetText("big there." & vbCrLf & "next", 6)
+        Menu(F1.EditToolStripMenuItem, F1.StrgTToolStripMenuItem)
+        Equal("there.", F1.TextBox1.SelectedText, "a word at the end of a line, without its line break")
     End Sub
 
     <Test>
@@ -120,5 +123,9 @@ Module EditTests
         SetText("a" & vbCrLf & "b" & vbCrLf & "c", 0, 3)
         Menu(F1.EditToolStripMenuItem, F1.StrgDToolStripMenuItem)
         Equal("a" & vbCrLf & "b" & vbCrLf & "a" & vbCrLf & "b" & vbCrLf & "c", F1.TextBox1.Text, "lines a and b duplicated below")
+        SetText("c" & vbCrLf & "d4", 4)
+        Menu(F1.EditToolStripMenuItem, F1.StrgDToolStripMenuItem)
+        Equal("c" & vbCrLf & "d4" & vbCrLf & "d4", F1.TextBox1.Text, "the last line duplicated on a line of its own")
+        Equal(7, F1.TextBox1.SelectionStart, "caret at the start of the copy")
     End Sub
 End Module

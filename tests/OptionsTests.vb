@@ -54,13 +54,13 @@ Module OptionsTests
         Equal("scrolled", F1.TextBox2.Text, "F1 again does not reload it")
         TypeInto(F1.TextBox2, "key Escape")
         Check(Not F1.mainContainer2.Visible, "Esc closes the pane when there was no second file")
-        Dim p = MakeFile("notes.txt", "my notes")
+        Dim p = MakeFile("notes.txt", Latin1("Straße und Müller"))
         AnswerFile("Show Second File", p)
         Menu(F1.ViewToolStripMenuItem, F1.ShowSecondFileToolStripMenuItem)
         Answered()
         Menu(F1.ReadmeToolStripMenuItem)
         TypeInto(F1.TextBox2, "key Escape")
-        Equal("my notes", F1.TextBox2.Text, "Esc returns to the second file")
+        Equal("Straße und Müller", F1.TextBox2.Text, "Esc returns to the second file in its code page")
         Equal("notes.txt (read-only)", F1.fileLabel2.Text, "its label")
     End Sub
 
