@@ -2,10 +2,16 @@
 ''' The text box of the two panes and of the work copies in Form2. It keeps the behaviour of the
 ''' Windows text box that the code relies on where Mono's text box differs: SelectionLength counts
 ''' the selected characters, setting SelectionStart keeps the length of the selection, line
-''' numbers count from 0, a change made by code clears the undo buffer, and Enter inserts CR LF.
+''' numbers count from 0, a change made by code clears the undo buffer, Enter inserts CR LF, a
+''' key pressed with Ctrl types nothing, and the ContextMenuStrip is the context menu.
 ''' </summary>
 Public Class EditorTextBox
     Inherits TextBox
+
+    Public Sub New()
+        ' Mono's text box sets a context menu of its own, which would win over the ContextMenuStrip.
+        ContextMenu = Nothing
+    End Sub
 
     Public Overrides Property SelectionLength As Integer
         Get
@@ -59,6 +65,7 @@ Public Class EditorTextBox
 
     Protected Overrides Sub OnKeyPress(e As KeyPressEventArgs)
         MyBase.OnKeyPress(e)
+        If ModifierKeys = Keys.Control AndAlso Not Char.IsControl(e.KeyChar) Then e.Handled = True
         If e.KeyChar = vbCr AndAlso Not e.Handled AndAlso Not [ReadOnly] Then
             MyBase.SelectedText = vbCrLf
             e.Handled = True

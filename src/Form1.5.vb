@@ -287,7 +287,7 @@ Partial Public Class Form1
         If gotoIsOpen = 1 Then Form7.Close()
         searchIsOpen = 1
         Form5.initForm()
-        Form5.Show()
+        Form5.Show(Me)
     End Sub
 
     Sub ReplaceToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ReplaceToolStripMenuItem.Click
@@ -297,7 +297,7 @@ Partial Public Class Form1
         If gotoIsOpen = 1 Then Form7.Close()
         replaceIsOpen = 1
         Form6.initForm()
-        Form6.Show()
+        Form6.Show(Me)
     End Sub
 
     Sub GoToToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles GoToToolStripMenuItem.Click
@@ -306,7 +306,7 @@ Partial Public Class Form1
         If replaceIsOpen = 1 Then Form6.Close()
         gotoIsOpen = 1
         Form7.initForm()
-        Form7.Show()
+        Form7.Show(Me)
     End Sub
     Private Sub EditToolStripMenuItem_DropDownOpening(sender As Object, e As EventArgs) Handles EditToolStripMenuItem.DropDownOpening
         On Error Resume Next

@@ -353,6 +353,8 @@ Partial Public Class Form1
             TextBox1.SelectionStart = startpos + selectionlength + (Len(TextBox1.Text) - length1)
             TextBox1.SelectionLength = 0
         End If
+        ' The focus comes back to the text later and restores the selection that setPos keeps.
+        setPos()
     End Sub
 
     Sub insertSCNow(s As String)

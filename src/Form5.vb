@@ -71,6 +71,7 @@ Public Class Form5
         System.Windows.Forms.Application.DoEvents()
         box.SelectionStart = p - 1
         box.SelectionLength = Len(TextBox1.Text)
+        Form1.setPos()
         Me.Activate()
         If Form2.FocusOn.Text = "1" Then
             Form1.updateStatus2()

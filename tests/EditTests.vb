@@ -31,6 +31,9 @@ Module EditTests
         Equal(7, F1.TextBox1.SelectionLength, "all selected")
         F1.DeleteToolStripMenuItem1.PerformClick()
         Equal("", F1.TextBox1.Text, "deleted")
+        TypeInto(F1.TextBox1, "click 3")
+        Check(F1.ContextMenuStrip1.Visible, "a right-click shows the program's context menu")
+        F1.ContextMenuStrip1.Close()
 
         Dim p = MakeFile("second.txt", "read only")
         AnswerFile("Show Second File", p)
@@ -82,6 +85,25 @@ Module EditTests
         Check(Status().Contains("*"), "marked changed")
         Menu(F1.EditToolStripMenuItem, F1.UndoToolStripMenuItem)
         Equal("Price: €", F1.TextBox1.Text, "undo removes the last insert")
+    End Sub
+
+    <Test>
+    Sub J22c_OnADesktopTheCaretStaysAfterTheCharacter()
+        StartEditor()
+        StartWindowManager()
+        SetText("ab")
+        TypeInto(F1.TextBox1, "key Left")
+        Answer("Insert Special Character", Sub(f)
+                                               Click(f, "€")
+                                               Click(f, "Close")
+                                           End Sub)
+        ClickAt(F1.EditToolStripMenuItem)
+        ClickAt(F1.InsertSpecialCharacterToolStripMenuItem)
+        Answered()
+        Pump(500)
+        Process.Start("xdotool", "type X").WaitForExit()
+        Pump(300)
+        Equal("a€Xb", F1.TextBox1.Text, "typed after the inserted character")
     End Sub
 
     <Test>

@@ -252,9 +252,23 @@ Module Harness
 
     ''' <summary>Clicks the middle of a control with xdotool, as a user does.</summary>
     Sub ClickAt(c As Control)
-        Dim p = c.PointToScreen(New Point(c.Width \ 2, c.Height \ 2))
+        ClickAt(c.PointToScreen(New Point(c.Width \ 2, c.Height \ 2)))
+    End Sub
+
+    ''' <summary>Clicks an item of an open menu with xdotool, as a user does.</summary>
+    Sub ClickAt(item As ToolStripItem)
+        ClickAt(item.Owner.PointToScreen(New Point(item.Bounds.X + item.Bounds.Width \ 2, item.Bounds.Y + item.Bounds.Height \ 2)))
+    End Sub
+
+    Sub ClickAt(p As Point)
         Process.Start("xdotool", "mousemove " & p.X & " " & p.Y & " click 1").WaitForExit()
         Pump(300)
+    End Sub
+
+    ''' <summary>Starts openbox to manage the windows, as on a desktop; the runner ends it after the test.</summary>
+    Sub StartWindowManager()
+        Process.Start("openbox", "--sm-disable")
+        Pump(1500)
     End Sub
 
     ''' <summary>Presses keys with the pointer over a dialog, from within its own loop.</summary>

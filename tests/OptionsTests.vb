@@ -165,21 +165,16 @@ Module OptionsTests
     Sub J52_MinimiseAndCloseButtons()
         StartEditor()
         ' Minimising needs a window manager, as on a desktop.
-        Dim wm = Process.Start("openbox", "--sm-disable")
-        Try
-            Pump(1500)
-            Menu(F1.SearchToolStripMenuItem, F1.FindToolStripMenuItem)
-            ClickAt(F1.PictureBox1)
-            WaitFor("the window to be minimised", Function() F1.WindowState = FormWindowState.Minimized)
-            Check(Not Editor.My.MyProject.Forms.Form5.Visible, "the Find dialog is hidden with the window")
-            F1.WindowState = FormWindowState.Normal
-            WaitFor("the Find dialog to come back", Function() Editor.My.MyProject.Forms.Form5.Visible)
-            Dim window = F1
-            ClickAt(F1.PictureBox2)
-            Check(window.IsDisposed OrElse Not window.Visible, "closed")
-        Finally
-            wm.Kill()
-        End Try
+        StartWindowManager()
+        Menu(F1.SearchToolStripMenuItem, F1.FindToolStripMenuItem)
+        ClickAt(F1.PictureBox1)
+        WaitFor("the window to be minimised", Function() F1.WindowState = FormWindowState.Minimized)
+        Check(Not Editor.My.MyProject.Forms.Form5.Visible, "the Find dialog is hidden with the window")
+        F1.WindowState = FormWindowState.Normal
+        WaitFor("the Find dialog to come back", Function() Editor.My.MyProject.Forms.Form5.Visible)
+        Dim window = F1
+        ClickAt(F1.PictureBox2)
+        Check(window.IsDisposed OrElse Not window.Visible, "closed")
     End Sub
 
     <Test>

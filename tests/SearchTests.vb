@@ -38,6 +38,25 @@ Module SearchTests
     End Sub
 
     <Test>
+    Sub J26c_OnADesktopFindComesToTheFrontAndKeepsTheHit()
+        StartEditor()
+        StartWindowManager()
+        SetText("one two" & vbCrLf & "two")
+        TypeInto(F1.TextBox1, "key ctrl+Home")
+        Menu(F1.SearchToolStripMenuItem, F1.FindToolStripMenuItem)
+        TypeInto(FindDialog().TextBox1, "type two")
+        Process.Start("xdotool", "key Return").WaitForExit()
+        Pump(500)
+        Equal("one two" & vbCrLf & "two", F1.TextBox1.Text, "typed into the dialog in front")
+        Check(Status().Contains("Pos 5/") AndAlso Status().Contains("(3 selected)"), "the hit in the status: " & Status())
+        Process.Start("xdotool", "key Escape").WaitForExit()
+        Pump(500)
+        Process.Start("xdotool", "type X").WaitForExit()
+        Pump(300)
+        Equal("one X" & vbCrLf & "two", F1.TextBox1.Text, "typing replaces the hit")
+    End Sub
+
+    <Test>
     Sub J26b_MatchCaseFindsNothingAndReportsTheEnd()
         StartEditor()
         SetText("alpha beta alpha", 0, 0)

@@ -52,6 +52,7 @@ Module ViewTests
         Equal(16.0F, F1.TextBox1.Font.Size, "size after a restart")
         TypeInto(F1.TextBox1, "key ctrl+KP_Subtract")
         Equal(14.0F, F1.TextBox1.Font.Size, "Ctrl and numpad minus")
+        Equal("", F1.TextBox1.Text, "nothing typed")
     End Sub
 
     <Test>
