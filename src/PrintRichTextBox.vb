@@ -12,6 +12,7 @@ Public Class PrintRichTextBox
     Private WithEvents document As New PrintDocument()
     Private printText As String
     Private printFont As Font
+    Private glyphFont As Font
     Private printFormat As StringFormat
     Private printPos As Integer
 
@@ -26,6 +27,9 @@ Public Class PrintRichTextBox
         printText = Text
         printFont = SelectionFont
         If printFont Is Nothing Then printFont = Font
+        ' Mono draws a font on a printer a third larger than its size in points, and a font sized
+        ' in pixels at that many points.
+        glyphFont = New Font(printFont.FontFamily, printFont.SizeInPoints, printFont.Style, GraphicsUnit.Pixel)
         printFormat = New StringFormat()
         If SelectionAlignment = HorizontalAlignment.Center Then printFormat.Alignment = StringAlignment.Center
         printPos = 0
@@ -34,25 +38,29 @@ Public Class PrintRichTextBox
 
     Private Sub document_PrintPage(sender As Object, e As PrintPageEventArgs) Handles document.PrintPage
         ' The page is drawn in points, the unit in which Mono draws on a printer whatever PageUnit
-        ' says; the margin bounds, in hundredths of an inch, are converted.
+        ' says. The text area is the page less the margins, in hundredths of an inch: Mono works
+        ' MarginBounds out on the portrait page in landscape too.
         e.Graphics.PageUnit = GraphicsUnit.Point
-        Dim area As New RectangleF(e.MarginBounds.X * 0.72F, e.MarginBounds.Y * 0.72F, e.MarginBounds.Width * 0.72F, e.MarginBounds.Height * 0.72F)
+        Dim paper = e.PageSettings.PaperSize, m = e.PageSettings.Margins
+        Dim page = If(e.PageSettings.Landscape, New SizeF(paper.Height, paper.Width), New SizeF(paper.Width, paper.Height))
+        Dim area As New RectangleF(m.Left * 0.72F, m.Top * 0.72F, (page.Width - m.Left - m.Right) * 0.72F, (page.Height - m.Top - m.Bottom) * 0.72F)
         Dim lineHeight = printFont.GetHeight(e.Graphics)
         Dim top = area.Top
-        Do While printPos < printText.Length AndAlso top + lineHeight <= area.Bottom
+        Do While printPos < printText.Length AndAlso top + lineHeight <= area.Bottom AndAlso area.Width > 0
             Dim lineEnd = printText.IndexOf(vbCrLf, printPos, StringComparison.Ordinal)
             If lineEnd < 0 Then lineEnd = printText.Length
             Dim part = printText.Substring(printPos, lineEnd - printPos)
             ' Of a line longer than the margins allow, what fits on one printed line comes now.
             Dim line As New RectangleF(area.Left, top, area.Width, lineHeight)
             Dim fitted, lines As Integer
-            e.Graphics.MeasureString(part, printFont, line.Size, printFormat, fitted, lines)
+            e.Graphics.MeasureString(part, glyphFont, line.Size, printFormat, fitted, lines)
             If fitted = 0 Then fitted = Math.Min(1, part.Length)
-            e.Graphics.DrawString(part.Substring(0, fitted), printFont, Brushes.Black, line, printFormat)
+            e.Graphics.DrawString(part.Substring(0, fitted), glyphFont, Brushes.Black, line, printFormat)
             printPos += fitted
             If printPos = lineEnd Then printPos += 2
             top += lineHeight
         Loop
-        e.HasMorePages = printPos < printText.Length
+        ' A page on which nothing could be printed ends the print, as every next page would too.
+        e.HasMorePages = printPos < printText.Length AndAlso top > area.Top
     End Sub
 End Class
