@@ -324,7 +324,8 @@ Partial Public Class Form1
             ' Only the help files lose one leading CRLF.
             If OpenFileDialog2.FileName = My.Application.Info.DirectoryPath & "\Hilfe.txt" Or OpenFileDialog2.FileName = My.Application.Info.DirectoryPath & "\Help.txt" Then If Strings.Left(TextBox2.Text, 2) = Chr(13) & Chr(10) Then TextBox2.Text = Strings.Right(TextBox2.Text, Len(TextBox2.Text) - 2)
 
-            ' The help files leave it as it was, so Esc brings the last second file back in its encoding.
+            ' The help files leave it as it was, so Esc brings the last second file back in its
+            ' encoding.
             If OpenFileDialog2.FileName <> My.Application.Info.DirectoryPath & "\Hilfe.txt" And OpenFileDialog2.FileName <> My.Application.Info.DirectoryPath & "\Help.txt" Then last2nd_U8 = 1
 
         Else
