@@ -77,10 +77,9 @@ Partial Public Class Form1
                 isUTF8 = 1
             Else
                 '#########   Start saving   #########
-                Dim AnsiFileWrite As New StreamWriter(SaveFileDialog1.FileName, False, Encoding.Default)
-                ' A line break follows the text, so a plain text file always ends with a newline.
-                AnsiFileWrite.Write(TextBox1.Text & vbCrLf) ' Schreibt Inhalt der TextBox in Datei.
-                AnsiFileWrite.Close() ' Schließt die Datei.
+                ' A line break follows the text, so a plain text file always ends with a newline. The
+                ' bytes of the default code page are written without a byte order mark.
+                File.WriteAllBytes(SaveFileDialog1.FileName, Encoding.Default.GetBytes(TextBox1.Text & vbCrLf)) ' Schreibt Inhalt der TextBox in Datei.
                 If Err.Number > 0 Then
                     savingError = 1
                 End If

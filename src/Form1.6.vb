@@ -41,9 +41,8 @@ Partial Public Class Form1
             If Err.Number > 0 Then serr = 1
             isUTF8 = 1
         Else
-            Dim ansiWriter As New StreamWriter(SaveFileDialog1.FileName, False, Encoding.Default)
-            ansiWriter.Write(TextBox1.Text)
-            ansiWriter.Close()
+            ' The bytes of the default code page, without a byte order mark.
+            File.WriteAllBytes(SaveFileDialog1.FileName, Encoding.Default.GetBytes(TextBox1.Text))
             If Err.Number > 0 Then serr = 1
             isUTF8 = 0
         End If

@@ -102,6 +102,21 @@ Module FileTests
         Equal(BitConverter.ToString(Latin1("äöü €" & vbCrLf)), BitConverter.ToString(File.ReadAllBytes(a)), "code-page file")
     End Sub
 
+    <Test(Locale:="C.UTF-8")>
+    Sub J10b_UnderAUtf8LocaleTheCodePageSavesWriteNoByteOrderMark()
+        StartEditor()
+        Dim p = MakeFile("plain.txt", "old")
+        OpenFile(p, 1)
+        F1.TextBox1.Text = "neu ä"
+        Menu(F1.FileToolStripMenuItem, F1.SaveToolStripMenuItem)
+        Equal(BitConverter.ToString(Encoding.UTF8.GetBytes("neu ä")), BitConverter.ToString(File.ReadAllBytes(p)), "Save")
+        Dim a = Path.Combine(Home, "as.txt")
+        AnswerFile("Save As", a, 1)
+        Menu(F1.FileToolStripMenuItem, F1.SaveAsToolStripMenuItem)
+        Answered()
+        Equal(BitConverter.ToString(Encoding.UTF8.GetBytes("neu ä" & vbCrLf)), BitConverter.ToString(File.ReadAllBytes(a)), "Save As")
+    End Sub
+
     <Test>
     Sub J11_DiscardChangesReloadsTheFile()
         StartEditor()

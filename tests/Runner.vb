@@ -3,11 +3,13 @@ Imports System.Reflection
 
 ''' <summary>
 ''' Marks a test. Every test runs in a child process of its own on a fresh settings folder (HOME),
-''' under a single-byte English locale, so that the default code page is Windows-1252 as on Windows.
+''' under a single-byte English locale, so that the default code page is Windows-1252 as on Windows,
+''' unless Locale names another.
 ''' </summary>
 <AttributeUsage(AttributeTargets.Method)>
 Public Class TestAttribute
     Inherits Attribute
+    Public Property Locale As String = "en_GB.ISO-8859-1"
 End Class
 
 Module Runner
@@ -51,7 +53,7 @@ Module Runner
         For Each v In {"LC_ALL", "LANGUAGE", "http_proxy"}
             psi.EnvironmentVariables.Remove(v)
         Next
-        psi.EnvironmentVariables("LANG") = "en_GB.ISO-8859-1"
+        psi.EnvironmentVariables("LANG") = t.GetCustomAttribute(Of TestAttribute)().Locale
         Dim p = Process.Start(psi)
         Dim ok = p.WaitForExit(180000)
         If Not ok Then p.Kill() : p.WaitForExit()
