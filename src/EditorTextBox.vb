@@ -1,9 +1,10 @@
 ''' <summary>
 ''' The text box of the two panes and of the work copies in Form2. It keeps the behaviour of the
 ''' Windows text box that the code relies on where Mono's text box differs: SelectionLength counts
-''' the selected characters, setting SelectionStart keeps the length of the selection, line
-''' numbers count from 0, a change made by code clears the undo buffer, Enter inserts CR LF, a
-''' key pressed with Ctrl types nothing, and the ContextMenuStrip is the context menu.
+''' the selected characters, setting SelectionStart keeps the length of the selection, SelectAll
+''' selects the whole text wherever the caret stands, line numbers count from 0, a change made by
+''' code clears the undo buffer, Enter inserts CR LF, a key pressed with Ctrl types nothing, and
+''' the ContextMenuStrip is the context menu.
 ''' </summary>
 Public Class EditorTextBox
     Inherits TextBox
@@ -37,6 +38,10 @@ Public Class EditorTextBox
         MyBase.SelectionLength = 0
         MyBase.SelectionStart = start
         MyBase.SelectionLength = length
+    End Sub
+
+    Public Shadows Sub SelectAll()
+        SetSelection(0, TextLength)
     End Sub
 
     Public Shadows Function GetLineFromCharIndex(index As Integer) As Integer

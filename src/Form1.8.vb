@@ -305,14 +305,14 @@ Partial Public Class Form1
 
     Private Sub TextBox1_GotFocus(sender As Object, e As EventArgs) Handles TextBox1.GotFocus
         On Error Resume Next
-        ' Restores the selection saved by Form1_LostFocus or setPos, then marks TextBox1 as the
-        ' focused box.
+        ' Restores the selection saved when TextBox1 or the form lost the focus or by setPos, then
+        ' marks TextBox1 as the focused box.
         TextBox1.SelectionStart = lastSelStart
         TextBox1.SelectionLength = lastSelLength
         Form2.FocusOn.Text = "0"
     End Sub
 
-    Private Sub Form1_LostFocus(sender As Object, e As EventArgs) Handles Me.LostFocus
+    Private Sub Form1_LostFocus(sender As Object, e As EventArgs) Handles Me.LostFocus, TextBox1.LostFocus
         On Error Resume Next
         lastSelStart = TextBox1.SelectionStart
         lastSelLength = TextBox1.SelectionLength

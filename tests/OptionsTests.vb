@@ -64,6 +64,26 @@ Module OptionsTests
         Equal("notes.txt (read-only)", F1.fileLabel2.Text, "its label")
     End Sub
 
+    <Test>
+    Sub J48b_OnADesktopTheCaretStaysAfterTheHelpAndADialog()
+        StartEditor()
+        StartWindowManager()
+        SetText("hello" & vbCrLf & "world")
+        TypeInto(F1.TextBox1, "key ctrl+End F1")
+        TypeInto(F1.TextBox2, "key Escape")
+        Process.Start("xdotool", "type Q").WaitForExit()
+        Pump(300)
+        Equal("hello" & vbCrLf & "worldQ", F1.TextBox1.Text, "typed after the help closed")
+        Process.Start("xdotool", "key ctrl+Home").WaitForExit()
+        Pump(300)
+        Answer("Save As", "Cancel")
+        Menu(F1.FileToolStripMenuItem, F1.SaveAsToolStripMenuItem)
+        Answered()
+        Process.Start("xdotool", "type Z").WaitForExit()
+        Pump(300)
+        Equal("Zhello" & vbCrLf & "worldQ", F1.TextBox1.Text, "typed after a cancelled dialog")
+    End Sub
+
     Function StartUpdateServer(version As String) As Process
         Dim folder = Path.Combine(Home, "server")
         Directory.CreateDirectory(Path.Combine(folder, "data"))
