@@ -152,8 +152,10 @@ Partial Public Class Form1
         startLine = TextBox1.GetLineFromCharIndex(TextBox1.SelectionStart)
         Dim endPos As Integer
         endPos = TextBox1.SelectionStart + TextBox1.SelectionLength
-        If endPos < TextBox1.SelectionStart Then
-            endPos = TextBox1.SelectionStart - 1
+        ' The last line is that of the last selected character, so a selection that ends at the
+        ' start of a line leaves that line alone.
+        If endPos > TextBox1.SelectionStart Then
+            endPos = endPos - 1
         End If
 
         Dim endLine

@@ -152,10 +152,11 @@ Partial Public Class Form1
                 ' 5
                 Err.Clear()
                 ' Err was cleared just before, so error_text reflects only this read. On failure
-                ' the assignment is skipped under On Error Resume Next.
+                ' the assignment is skipped under On Error Resume Next, and the open ends at 20.
                 TextBox1.Text = My.Computer.FileSystem.ReadAllText(OpenFileDialog1.FileName, System.Text.Encoding.UTF8)
                 If Err.Number > 0 Then
                     error_text = 1
+                    GoTo 20
                 End If
 
                 antwort = 0
@@ -181,6 +182,7 @@ Partial Public Class Form1
                 TextBox1.Text = My.Computer.FileSystem.ReadAllText(OpenFileDialog1.FileName, System.Text.Encoding.Default)
                 If Err.Number > 0 Then
                     error_text = 1
+                    GoTo 20
                 End If
 
                 antwort = 0
@@ -292,7 +294,13 @@ Partial Public Class Form1
             TextBox1.Focus()
             Form2.FocusOn.Text = "0"
 
+20:
             If error_text = 1 Then ' 5
+                ' A file that could not be read leaves the open document, its name and its
+                ' encoding as they were.
+                OpenFileDialog1.FileName = SaveFileDialog1.FileName
+                discardU8 = 0
+                Me.Cursor = Cursors.Arrow
                 If Form2.Lang.Text = "1" Then
                     MsgBox("Beim Lesen der Datei trat ein Fehler auf.", MsgBoxStyle.Critical, "Öffnen")
                 Else

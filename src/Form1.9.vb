@@ -97,8 +97,9 @@ Partial Public Class Form1
         Else
             ' InStr is 1-based, so SelectionStart + 1 is the current selection start. The extra 1
             ' starts one character later, so the current match is skipped. A selection at index 10
-            ' searches from position 12, which is index 11.
-            pos1 = TextBox1.SelectionStart + 2
+            ' searches from position 12, which is index 11. With nothing selected, the search
+            ' starts at the caret.
+            pos1 = TextBox1.SelectionStart + 1 + Math.Sign(TextBox1.SelectionLength)
         End If
 
 10:
@@ -108,10 +109,11 @@ Partial Public Class Form1
             If Form2.LastCase.Text = "1" Then
                 ' Four spaces are prepended so a match at the very first character still yields a
                 ' position, offset by 4. A match at index 0 returns 5, and 5 - 5 gives
-                ' SelectionStart 0.
-                i = InStr(1, "    " & TextBox1.Text, Form2.lastTerm1.Text, CompareMethod.Binary)
+                ' SelectionStart 0. The search starts at 5, so a term that begins with a blank is
+                ' not matched in the spaces.
+                i = InStr(5, "    " & TextBox1.Text, Form2.lastTerm1.Text, CompareMethod.Binary)
             Else
-                i = InStr(1, "    " & LCase(TextBox1.Text), LCase(Form2.lastTerm1.Text), CompareMethod.Binary)
+                i = InStr(5, "    " & LCase(TextBox1.Text), LCase(Form2.lastTerm1.Text), CompareMethod.Binary)
             End If
             If i = 0 Then GoTo 1
             TextBox1.SelectionStart = i - 5
@@ -169,7 +171,9 @@ Partial Public Class Form1
         pos2 = TextBox1.SelectionStart
         line1 = TextBox1.GetLineFromCharIndex(TextBox1.SelectionStart)
         i = TextBox1.SelectionStart + TextBox1.SelectionLength
-        If i < TextBox1.SelectionStart Then i = TextBox1.SelectionStart - 1
+        ' The last line is that of the last selected character, so a selection that ends at the
+        ' start of a line leaves that line alone.
+        If i > TextBox1.SelectionStart Then i = i - 1
         line2 = TextBox1.GetLineFromCharIndex(i)
         oldSS = TextBox1.SelectionLength
         oldLen = Len(TextBox1.Text)

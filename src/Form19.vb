@@ -348,6 +348,8 @@ Public Class Form19
 
     Private Sub Button6_Click(sender As Object, e As EventArgs) Handles Button6.Click
         On Error Resume Next
+        ' At the start of the text there is no character before the caret to delete.
+        If Form1.TextBox1.SelectionStart = 0 Then Exit Sub
         If createUndoNow = 1 Then
             createUndoNow = 0
             Form1.createUndo()

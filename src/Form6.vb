@@ -57,10 +57,11 @@ Public Class Form6
                     ' The document is prefixed with four spaces, so InStr returns the match
                     ' position plus four, and p - 5 turns it into a zero-based caret position. For
                     ' example, a match at the very first character gives p = 5 and SelectionStart
-                    ' 0.
-                    p = InStr(1, "    " + Form1.TextBox1.Text, TextBox1.Text)
+                    ' 0. The search starts at 5, so a term that begins with a blank is not matched
+                    ' in the spaces.
+                    p = InStr(5, "    " + Form1.TextBox1.Text, TextBox1.Text)
                 Else
-                    p = InStr(1, "    " + LCase(Form1.TextBox1.Text), LCase(TextBox1.Text))
+                    p = InStr(5, "    " + LCase(Form1.TextBox1.Text), LCase(TextBox1.Text))
                 End If
                 If p <> 0 Then
                     Form1.Activate()

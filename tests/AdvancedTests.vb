@@ -150,6 +150,14 @@ Module AdvancedTests
         Equal("x┌─╗╤┴ ", F1.TextBox1.Text, "single, double, mixed and single frame characters and a space")
         Menu(F1.EditToolStripMenuItem, F1.UndoToolStripMenuItem)
         Equal("x", F1.TextBox1.Text, "one undo takes the drawing back")
+        SetText("ab", 0)
+        Answer("Draw Lines & Tables", Sub(f)
+                                           DirectCast(f, Editor.Form19).Button6.PerformClick()
+                                           DirectCast(f, Editor.Form19).Button4.PerformClick()
+                                       End Sub)
+        Menu(F1.AdvancedToolStripMenuItem, F1.DrawLinesTablesToolStripMenuItem)
+        Answered()
+        Equal("ab", F1.TextBox1.Text, "the backspace button at the start deletes nothing")
     End Sub
 
     Sub Remove(item As ToolStripMenuItem, text As String, expected As String)

@@ -132,22 +132,34 @@ Module EditTests
         SetText("big there." & vbCrLf & "next", 6)
         Menu(F1.EditToolStripMenuItem, F1.StrgTToolStripMenuItem)
         Equal("there.", F1.TextBox1.SelectedText, "a word at the end of a line, without its line break")
+        AnswerFile("Show Second File", MakeFile("second.txt", "one two" & vbCrLf & "x"))
+        Menu(F1.ViewToolStripMenuItem, F1.ShowSecondFileToolStripMenuItem)
+        Answered()
+        F1.TextBox2.Select(5, 0)
+        Menu(F1.EditToolStripMenuItem, F1.StrgTToolStripMenuItem)
+        Equal("two", F1.TextBox2.SelectedText, "the same in the second pane")
     End Sub
 
     <Test>
     Sub J24_CtrlYDeletesTheSelectedLines()
         StartEditor()
-        SetText("a" & vbCrLf & "b" & vbCrLf & "c" & vbCrLf & "d", 3, 3)
+        SetText("a" & vbCrLf & "b" & vbCrLf & "c" & vbCrLf & "d", 3, 4)
         Menu(F1.EditToolStripMenuItem, F1.StrgYToolStripMenuItem)
         Equal("a" & vbCrLf & "d", F1.TextBox1.Text, "lines b and c deleted")
+        SetText("a" & vbCrLf & "b" & vbCrLf & "c", 3, 3)
+        Menu(F1.EditToolStripMenuItem, F1.StrgYToolStripMenuItem)
+        Equal("a" & vbCrLf & "c", F1.TextBox1.Text, "a selection up to the next line's start deletes line b alone")
     End Sub
 
     <Test>
     Sub J25_CtrlDDuplicatesTheSelectedLines()
         StartEditor()
-        SetText("a" & vbCrLf & "b" & vbCrLf & "c", 0, 3)
+        SetText("a" & vbCrLf & "b" & vbCrLf & "c", 0, 4)
         Menu(F1.EditToolStripMenuItem, F1.StrgDToolStripMenuItem)
         Equal("a" & vbCrLf & "b" & vbCrLf & "a" & vbCrLf & "b" & vbCrLf & "c", F1.TextBox1.Text, "lines a and b duplicated below")
+        SetText("a" & vbCrLf & "b", 0, 3)
+        Menu(F1.EditToolStripMenuItem, F1.StrgDToolStripMenuItem)
+        Equal("a" & vbCrLf & "a" & vbCrLf & "b", F1.TextBox1.Text, "a selection up to the next line's start duplicates line a alone")
         SetText("c" & vbCrLf & "d4", 4)
         Menu(F1.EditToolStripMenuItem, F1.StrgDToolStripMenuItem)
         Equal("c" & vbCrLf & "d4" & vbCrLf & "d4", F1.TextBox1.Text, "the last line duplicated on a line of its own")

@@ -29,6 +29,20 @@ Module FileTests
         Equal("Grüße" & vbCrLf & "zwei", F1.TextBox1.Text, "text")
         Equal("plain.txt – SELRINO Text File Editor", F1.Text, "title")
         Check(Not Status().Contains("*"), "unchanged after opening")
+        ' A file that cannot be read leaves the open document as it was, and Save writes to it.
+        Dim locked = MakeFile("locked.txt", "theirs")
+        Using lock As New FileStream(locked, FileMode.Open, FileAccess.Read, FileShare.None)
+            AnswerFile("Open", locked)
+            Answer("Open", "OK")
+            Menu(F1.FileToolStripMenuItem, F1.OpenToolStripMenuItem)
+            Answered()
+        End Using
+        Check(Messages.Last().EndsWith("An error occurred while reading the file."), "read error shown")
+        Equal("plain.txt – SELRINO Text File Editor", F1.Text, "title after the failed open")
+        F1.TextBox1.Text = "mine"
+        Menu(F1.FileToolStripMenuItem, F1.SaveToolStripMenuItem)
+        Equal("theirs", File.ReadAllText(locked), "the unread file is untouched")
+        Equal("mine", File.ReadAllText(p), "Save writes to the open document")
     End Sub
 
     <Test>

@@ -35,6 +35,15 @@ Module SearchTests
         FindDialog().Button1.PerformClick()
         Equal(2, F1.TextBox2.SelectionStart, "match in the second pane")
         Equal(5, F1.TextBox2.SelectionLength, "match length in the second pane")
+        ' From the top, a term that begins with a blank is found in the text, not before it.
+        SetText("ab ab")
+        Menu(F1.SearchToolStripMenuItem, F1.FindToolStripMenuItem)
+        FindDialog().TextBox1.Text = " ab"
+        FindDialog().Button1.PerformClick()
+        FindDialog().Button2.PerformClick()
+        F1.TextBox1.Select(0, 0)
+        Menu(F1.SearchToolStripMenuItem, F1.FindNextToolStripMenuItem)
+        Equal(2, F1.TextBox1.SelectionStart, "F3 from the top, a term with a leading blank")
     End Sub
 
     <Test>
@@ -87,6 +96,16 @@ Module SearchTests
         d.Button1.PerformClick()
         Answered()
         Equal("z y x y x", F1.TextBox1.Text, "Yes, No, Cancel")
+        d.Button2.PerformClick()
+        SetText("ab ab")
+        Menu(F1.SearchToolStripMenuItem, F1.ReplaceToolStripMenuItem)
+        d = Editor.My.MyProject.Forms.Form6
+        d.TextBox1.Text = " ab"
+        Answer("Replace", "Yes")
+        Answer("Replace", "No")
+        d.Button1.PerformClick()
+        Answered()
+        Equal("abz", F1.TextBox1.Text, "from the top, a term with a leading blank")
         d.Button2.PerformClick()
         SetText("a b a")
         Menu(F1.SearchToolStripMenuItem, F1.ReplaceToolStripMenuItem)
