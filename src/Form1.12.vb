@@ -46,6 +46,7 @@ Partial Public Class Form1
         ' digits.
         Dim myHashBuffer = System.Text.Encoding.UTF8.GetBytes(TextBox1.SelectedText)
         myHashBuffer = myHash.ComputeHash(myHashBuffer)
+        myHash.Dispose()
 
         Dim sb As New System.Text.StringBuilder()
         For Each b As Byte In myHashBuffer
@@ -285,8 +286,8 @@ Partial Public Class Form1
             realText = realText.Replace(vbCrLf + vbCrLf, vbCrLf)
         Next i
 
-        ' The CRLF and marker add 19 characters, which the final Left(..., Len - 19) trims again.
-        ' The CRLF ensures the last real line is followed by a break, so the loop below also
+        ' The final Left cuts the text at this CRLF again, with the marker and any tabs put before
+        ' it. The CRLF ensures the last real line is followed by a break, so the loop below also
         ' indents it.
         realText = realText + vbCrLf + "#CODE_FORMAT_EOF#"
         Dim neue As Integer = 0
@@ -505,7 +506,7 @@ addTabs:
             realText = Strings.Right(realText, Len(realText) - 2)
         End If
 
-        TextBox1.Text = Strings.Left(realText, Len(realText) - 19)
+        TextBox1.Text = Strings.Left(realText, InStrRev(realText, vbCrLf) - 1)
         notNow = 0
         Me.Cursor = Cursors.Arrow
         Exit Sub

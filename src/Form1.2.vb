@@ -108,12 +108,12 @@ Partial Public Class Form1
                 Else
 
 
-                    ' Recording is skipped when the selected file is the program's own help file
-                    ' and the current label already names it.
-                    If OpenFileDialog1.FileName = My.Application.Info.DirectoryPath + "\Help.txt" And fileLabel.Text = "Help.txt" Then ' 11
+                    ' Recording is skipped when the current document is the program's own help
+                    ' file and the current label names it.
+                    If SaveFileDialog1.FileName = My.Application.Info.DirectoryPath + "\Help.txt" And fileLabel.Text = "Help.txt" Then ' 11
                     Else
 
-                        If OpenFileDialog1.FileName = My.Application.Info.DirectoryPath + "\Hilfe.txt" And fileLabel.Text = "Hilfe.txt" Then ' 12
+                        If SaveFileDialog1.FileName = My.Application.Info.DirectoryPath + "\Hilfe.txt" And fileLabel.Text = "Hilfe.txt" Then ' 12
                             GoTo 10
                         End If ' 12
 

@@ -55,8 +55,11 @@ Partial Public Class Form1
                 ElseIf File.Exists(SaveFileDialog1.FileName) = True Then
                     '#########   create .bak file   #########
                     FileSystem.SetAttr(SaveFileDialog1.FileName & ".bak", FileAttribute.Normal) 'Setzt temporär normale Dateiattibute
+                    Err.Clear()
                     ' The True argument replaces an existing .bak file.
                     File.Copy(SaveFileDialog1.FileName, SaveFileDialog1.FileName & ".bak", True) ' Überschreibt diese ohne Nachfrage!
+                    ' Without the backup that was asked for, the file is not overwritten.
+                    If Err.Number > 0 Then GoTo 30
                 End If
 10:
             End If
@@ -85,6 +88,9 @@ Partial Public Class Form1
                 End If
                 isUTF8 = 0
             End If
+30:
+            ' A failed backup copy or write leaves its error number here.
+            If Err.Number > 0 Then savingError = 1
             ' From here on OpenFileDialog1.FileName holds the path of the current file.
             OpenFileDialog1.FileName = SaveFileDialog1.FileName
             ' Dir returns only the file name. The attribute flags let read-only, hidden and system

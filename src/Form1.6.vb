@@ -26,7 +26,10 @@ Partial Public Class Form1
                 ' Clears the attributes of an existing backup so the overwriting copy is not
                 ' blocked by a read-only flag.
                 SetAttr(SaveFileDialog1.FileName & ".bak", vbNormal)
+                Err.Clear()
                 System.IO.File.Copy(SaveFileDialog1.FileName, SaveFileDialog1.FileName & ".bak", True)
+                ' Without the backup that was asked for, the file is not overwritten.
+                If Err.Number > 0 Then serr = 1 : GoTo 30
             End If
 10:
         End If
@@ -47,6 +50,7 @@ Partial Public Class Form1
             isUTF8 = 0
         End If
 
+30:
         ' Attribute mask 7 (read-only, hidden, system) lets Dir return the bare file name even for
         ' such files.
         Form2.dnShortener2.Text = Dir(SaveFileDialog1.FileName, 7)
@@ -177,8 +181,13 @@ Partial Public Class Form1
 20:
             Form11.printField.Text = Form2.pgBrkPrint.Text
             Form11.printField.SelectAll()
-            Form11.printField.SelectionFont = _
+            If Form2.FocusOn.Text = "1" Then
+                Form11.printField.SelectionFont = _
+                New System.Drawing.Font(TextBox2.Font.Name, c)
+            Else
+                Form11.printField.SelectionFont = _
                 New System.Drawing.Font(TextBox1.Font.Name, c)
+            End If
             If (CenterTextToolStripMenuItem.Checked) = True Then
                 Form11.printField.SelectionAlignment = System.Windows.Forms.HorizontalAlignment.Center
             Else

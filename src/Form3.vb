@@ -104,9 +104,10 @@ Public Class Form3
             If Index <> 0 Then GoTo 10
         Next i
         Dim lenX As Integer = Len(Form2.workCopy.Text)
-        ' Counts each space not preceded by a space, so a run of spaces ends one word: "ab  cd "
-        ' gives 2.
-        For c As Integer = 1 To lenX
+        ' Counts each space not preceded by a space, so a run of spaces ends one word and leading
+        ' spaces end none: "ab  cd " gives 2.
+        word = " "
+        For c As Integer = 0 To lenX
             Form2.workCopy.SelectionStart = c
             Form2.workCopy.SelectionLength = 1
             If Form2.workCopy.SelectedText = " " Then

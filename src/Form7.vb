@@ -12,8 +12,9 @@ Public Class Form7
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
         Dim i As Integer
         On Error Resume Next
-        ' An empty value leaves the dialog open and saves nothing.
-        If TextBox1.Text = "" Then
+        ' An empty or non-numeric value, or a position below 1, leaves the dialog open and saves
+        ' nothing.
+        If Not IsNumeric(TextBox1.Text) OrElse (ComboBox1.Text = "Position" And CDbl(TextBox1.Text) < 1) Then
             Exit Sub
         End If
         posWasSet = 1
