@@ -3,8 +3,8 @@
 ''' Windows text box that the code relies on where Mono's text box differs: SelectionLength counts
 ''' the selected characters, setting SelectionStart keeps the length of the selection, SelectAll
 ''' selects the whole text wherever the caret stands, line numbers count from 0, a change made by
-''' code clears the undo buffer, Enter inserts CR LF, a key pressed with Ctrl types nothing, and
-''' the ContextMenuStrip is the context menu.
+''' code clears the undo buffer, Enter inserts CR LF, an insertion redraws the lines below it, a
+''' key pressed with Ctrl types nothing, and the ContextMenuStrip is the context menu.
 ''' </summary>
 Public Class EditorTextBox
     Inherits TextBox
@@ -64,6 +64,9 @@ Public Class EditorTextBox
         End Get
         Set(value As String)
             MyBase.SelectedText = value
+            ' Mono repaints only the caret's line after an inserted line break; the lines below
+            ' it are drawn again here.
+            Invalidate()
             ClearUndo()
         End Set
     End Property
@@ -73,6 +76,7 @@ Public Class EditorTextBox
         If ModifierKeys = Keys.Control AndAlso Not Char.IsControl(e.KeyChar) Then e.Handled = True
         If e.KeyChar = vbCr AndAlso Not e.Handled AndAlso Not [ReadOnly] Then
             MyBase.SelectedText = vbCrLf
+            Invalidate()
             e.Handled = True
         End If
     End Sub

@@ -223,6 +223,22 @@ Module Harness
         StartAgain()
     End Sub
 
+    ''' <summary>Whether the character at index of a text box shows on the screen: its cell is not all background.</summary>
+    Function Drawn(box As TextBox, index As Integer) As Boolean
+        Dim p = box.PointToScreen(box.GetPositionFromCharIndex(index))
+        Using shot As New Bitmap(box.Font.Height, box.Font.Height)
+            Using g = Graphics.FromImage(shot)
+                g.CopyFromScreen(p, Point.Empty, shot.Size)
+            End Using
+            For x = 0 To shot.Width - 1
+                For y = 0 To shot.Height - 1
+                    If shot.GetPixel(x, y).ToArgb() <> box.BackColor.ToArgb() Then Return True
+                Next
+            Next
+        End Using
+        Return False
+    End Function
+
     ''' <summary>The status line of the main text, as the status bar shows it.</summary>
     Function Status() As String
         F1.updateStatus()
