@@ -48,6 +48,7 @@ Partial Public Class Form1
                 End If
             Next
             SaveSetting("SELRINO Text File Editor gen1", "Settings", "Last_Folder", TargetFolder)
+            Dim savingError As Integer = 0
             If GetSetting("SELRINO Text File Editor gen1", "Settings", "Create_Bak_File", 0) = 1 Then
                 ' The help files next to the program never get a .bak copy; this branch does
                 ' nothing on purpose.
@@ -59,11 +60,10 @@ Partial Public Class Form1
                     ' The True argument replaces an existing .bak file.
                     File.Copy(SaveFileDialog1.FileName, SaveFileDialog1.FileName & ".bak", True) ' Überschreibt diese ohne Nachfrage!
                     ' Without the backup that was asked for, the file is not overwritten.
-                    If Err.Number > 0 Then GoTo 30
+                    If Err.Number > 0 Then savingError = 1 : GoTo 30
                 End If
 10:
             End If
-            Dim savingError As Integer = 0
             ' With On Error Resume Next a failing line just goes on, so the error number is
             ' cleared here to make the checks below report only the write.
             Err.Clear()
@@ -89,8 +89,6 @@ Partial Public Class Form1
                 isUTF8 = 0
             End If
 30:
-            ' A failed backup copy or write leaves its error number here.
-            If Err.Number > 0 Then savingError = 1
             ' From here on OpenFileDialog1.FileName holds the path of the current file.
             OpenFileDialog1.FileName = SaveFileDialog1.FileName
             ' Dir returns only the file name. The attribute flags let read-only, hidden and system

@@ -107,8 +107,7 @@ Module EditTests
         ClickAt(F1.InsertSpecialCharacterToolStripMenuItem)
         Answered()
         Pump(500)
-        Process.Start("xdotool", "type X").WaitForExit()
-        Pump(300)
+        Press("type X")
         Equal("a€Xb", F1.TextBox1.Text, "typed after the inserted character")
     End Sub
 

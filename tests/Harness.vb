@@ -262,6 +262,11 @@ Module Harness
     ''' <summary>Clicks into a control and types keys there with xdotool, as a user does.</summary>
     Sub TypeInto(c As Control, keys As String)
         ClickAt(c)
+        Press(keys)
+    End Sub
+
+    ''' <summary>Runs an xdotool key or type command in the window that has the focus, as a user types.</summary>
+    Sub Press(keys As String)
         Process.Start("xdotool", keys).WaitForExit()
         Pump(300)
     End Sub

@@ -60,8 +60,7 @@ Module SearchTests
         Check(Status().Contains("Pos 5/") AndAlso Status().Contains("(3 selected)"), "the hit in the status: " & Status())
         Process.Start("xdotool", "key Escape").WaitForExit()
         Pump(500)
-        Process.Start("xdotool", "type X").WaitForExit()
-        Pump(300)
+        Press("type X")
         Equal("one X" & vbCrLf & "two", F1.TextBox1.Text, "typing replaces the hit")
     End Sub
 
