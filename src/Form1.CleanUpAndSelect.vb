@@ -200,12 +200,10 @@ Partial Public Class Form1
             End If
         End If
         If Form2.Lang.Text = "1" Then
-            ' vbAbortRetryIgnore (2) plus vbOKCancel (1) adds up to 3, the Yes/No/Cancel button
-            ' set, so result is vbYes, vbNo or vbCancel. Yes joins lines with a space and No joins
-            ' them with nothing.
-            result = MsgBox("Möchten Sie überall dort, wo sich zuvor ein Zeilenumbruch befand, ein Leerzeichen einfügen? So vermeiden Sie, dass separate Worte aneinanderkleben.", vbQuestion + vbAbortRetryIgnore + vbOKCancel, "Alle Zeilenumbrüche entfernen")
+            ' Yes joins lines with a space and No joins them with nothing.
+            result = MsgBox("Möchten Sie überall dort, wo sich zuvor ein Zeilenumbruch befand, ein Leerzeichen einfügen? So vermeiden Sie, dass separate Worte aneinanderkleben.", vbQuestion + vbYesNoCancel, "Alle Zeilenumbrüche entfernen")
         Else
-            result = MsgBox("Do you want to insert a space wherever there was a line break before? This will avoid separate words sticking together.", vbQuestion + vbAbortRetryIgnore + vbOKCancel, "Remove All Line Breaks")
+            result = MsgBox("Do you want to insert a space wherever there was a line break before? This will avoid separate words sticking together.", vbQuestion + vbYesNoCancel, "Remove All Line Breaks")
         End If
         If result = vbCancel Then
             Exit Sub

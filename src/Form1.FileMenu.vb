@@ -30,9 +30,9 @@ Partial Public Class Form1
         ' The presence of the "_is_ws" file decides which executable name is launched.
         If IO.File.Exists(My.Application.Info.DirectoryPath & "\_is_ws") Then
             ' The "/n" argument is what Timer3_Tick checks to hide Form12 and skip opening files.
-            Shell("""" & My.Application.Info.DirectoryPath & "\SELRINO Text File Editor.exe"" /n", 1)
+            Shell("""" & My.Application.Info.DirectoryPath & "\SELRINO Text File Editor.exe"" /n", AppWinStyle.NormalFocus)
         Else
-            Shell("""" & My.Application.Info.DirectoryPath & "\Editor.exe"" /n", 1)
+            Shell("""" & My.Application.Info.DirectoryPath & "\Editor.exe"" /n", AppWinStyle.NormalFocus)
         End If
         Me.Cursor = Cursors.Arrow
 
@@ -184,7 +184,7 @@ Partial Public Class Form1
                 End If
             Next
         End If
-        Shell("explorer.exe """ & fd & """", 1)
+        Shell("explorer.exe """ & fd & """", AppWinStyle.NormalFocus)
         Me.Cursor = Cursors.Arrow
     End Sub
 
@@ -335,9 +335,9 @@ Partial Public Class Form1
         If e.Button = MouseButtons.Right Then Exit Sub
         Me.Cursor = Cursors.WaitCursor
         If Form2.Lang.Text = "1" Then
-            Shell("explorer.exe ""https://www.texteditor-home.example/editor/""", 1)
+            Shell("explorer.exe ""https://www.texteditor-home.example/editor/""", AppWinStyle.NormalFocus)
         Else
-            Shell("explorer.exe ""https://www.texteditor-home.example/editor/en.php""", 1)
+            Shell("explorer.exe ""https://www.texteditor-home.example/editor/en.php""", AppWinStyle.NormalFocus)
         End If
         Me.Cursor = Cursors.Arrow
     End Sub

@@ -37,12 +37,10 @@ Partial Public Class Form1
         Dim antwort
         If changes = 1 Then
             If Form2.Lang.Text = "1" Then
-                ' AbortRetryIgnore (2) plus OkCancel (1) add up to 3, which is the YesNoCancel
-                ' style. The box therefore shows Yes, No and Cancel. No falls through and discards
-                ' the changes.
-                antwort = MsgBox("Das Dokument wurde seit dem letzten Speichern geändert." + vbCrLf + "Möchten Sie die Änderungen jetzt speichern?", MsgBoxStyle.AbortRetryIgnore + MsgBoxStyle.OkCancel + MsgBoxStyle.Question, Title:="Text File Editor")
+                ' No falls through and discards the changes.
+                antwort = MsgBox("Das Dokument wurde seit dem letzten Speichern geändert." + vbCrLf + "Möchten Sie die Änderungen jetzt speichern?", MsgBoxStyle.YesNoCancel + MsgBoxStyle.Question, Title:="Text File Editor")
             Else
-                antwort = MsgBox("The document has been modified since last saving." + vbCrLf + "Do you want to save changes now?", MsgBoxStyle.AbortRetryIgnore + MsgBoxStyle.OkCancel + MsgBoxStyle.Question, Title:="Text File Editor")
+                antwort = MsgBox("The document has been modified since last saving." + vbCrLf + "Do you want to save changes now?", MsgBoxStyle.YesNoCancel + MsgBoxStyle.Question, Title:="Text File Editor")
             End If
             If antwort = MsgBoxResult.Cancel Then
                 Exit Sub
@@ -82,9 +80,9 @@ Partial Public Class Form1
             If OpenFileDialog1.FileNames.Count > 1 Then ' 8
                 For i As Integer = 0 To OpenFileDialog1.FileNames.Count - 1
                     If IO.File.Exists(My.Application.Info.DirectoryPath + "\_is_ws") Then
-                        Shell(My.Application.Info.DirectoryPath + "\SELRINO Text File Editor.exe " + OpenFileDialog1.FileNames(i).ToString, 1)
+                        Shell(My.Application.Info.DirectoryPath + "\SELRINO Text File Editor.exe " + OpenFileDialog1.FileNames(i), AppWinStyle.NormalFocus)
                     Else
-                        Shell(My.Application.Info.DirectoryPath + "\Editor.exe " + OpenFileDialog1.FileNames(i).ToString, 1)
+                        Shell(My.Application.Info.DirectoryPath + "\Editor.exe " + OpenFileDialog1.FileNames(i), AppWinStyle.NormalFocus)
                     End If
                 Next i
             Else ' 8
@@ -360,9 +358,9 @@ Partial Public Class Form1
         Dim antwort
         If changes = 1 Then
             If Form2.Lang.Text = "1" Then
-                antwort = MsgBox("Das Dokument wurde seit dem letzten Speichern geändert." + vbCrLf + "Möchten Sie die Änderungen jetzt speichern?", MsgBoxStyle.AbortRetryIgnore + MsgBoxStyle.OkCancel + MsgBoxStyle.Question, Title:="Text File Editor")
+                antwort = MsgBox("Das Dokument wurde seit dem letzten Speichern geändert." + vbCrLf + "Möchten Sie die Änderungen jetzt speichern?", MsgBoxStyle.YesNoCancel + MsgBoxStyle.Question, Title:="Text File Editor")
             Else
-                antwort = MsgBox("The document has been modified since last saving." + vbCrLf + "Do you want to save changes now?", MsgBoxStyle.AbortRetryIgnore + MsgBoxStyle.OkCancel + MsgBoxStyle.Question, Title:="Text File Editor")
+                antwort = MsgBox("The document has been modified since last saving." + vbCrLf + "Do you want to save changes now?", MsgBoxStyle.YesNoCancel + MsgBoxStyle.Question, Title:="Text File Editor")
             End If
             If antwort = MsgBoxResult.Cancel Then
                 Exit Sub

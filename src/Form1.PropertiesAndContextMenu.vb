@@ -349,11 +349,9 @@ Partial Public Class Form1
             Dim answer As Object
 
             If Form2.Lang.Text = "1" Then
-                ' OkCancel plus AbortRetryIgnore adds up to the YesNoCancel style, so the answer
-                ' is Yes, No or Cancel.
-                answer = MsgBox("Das Dokument wurde seit dem letzten Speichern geändert." + vbCrLf + "Möchten Sie die Änderungen jetzt speichern?", MsgBoxStyle.OkCancel + MsgBoxStyle.AbortRetryIgnore + MsgBoxStyle.Question, "Text File Editor")
+                answer = MsgBox("Das Dokument wurde seit dem letzten Speichern geändert." + vbCrLf + "Möchten Sie die Änderungen jetzt speichern?", MsgBoxStyle.YesNoCancel + MsgBoxStyle.Question, "Text File Editor")
             Else
-                answer = MsgBox("The document has been modified since last saving." + vbCrLf + "Do you want to save changes now?", MsgBoxStyle.OkCancel + MsgBoxStyle.AbortRetryIgnore + MsgBoxStyle.Question, "Text File Editor")
+                answer = MsgBox("The document has been modified since last saving." + vbCrLf + "Do you want to save changes now?", MsgBoxStyle.YesNoCancel + MsgBoxStyle.Question, "Text File Editor")
             End If
 
             ' Cancel keeps the window open. No falls through and still records the last file.

@@ -61,9 +61,9 @@ Partial Public Class Form1
 
         If serr = 1 Then
             If Form2.Lang.Text = "1" Then
-                MsgBox("Beim Speichern trat ein Fehler auf. Bitte speichern Sie diese Datei an einem anderen Ort, um Datenverlust zu vermeiden.", 16, "Speichern")
+                MsgBox("Beim Speichern trat ein Fehler auf. Bitte speichern Sie diese Datei an einem anderen Ort, um Datenverlust zu vermeiden.", MsgBoxStyle.Critical, "Speichern")
             Else
-                MsgBox("An error occurred while saving. Please save this file in a different location to avoid data loss.", 16, "Save")
+                MsgBox("An error occurred while saving. Please save this file in a different location to avoid data loss.", MsgBoxStyle.Critical, "Save")
             End If
             ' A failed save cancels a pending quit so the window stays open with the unsaved text.
             quitAfterSaving = 0
@@ -82,9 +82,9 @@ Partial Public Class Form1
         On Error Resume Next
         If Form2.FocusOn.Text = "1" Then
             If Form2.Lang.Text = "1" Then
-                MsgBox("Sie befinden sich im Fenster der zweiten Datei. Wenn Sie fortfahren, wird ihr Inhalt gedruckt.", 64, "Drucken")
+                MsgBox("Sie befinden sich im Fenster der zweiten Datei. Wenn Sie fortfahren, wird ihr Inhalt gedruckt.", MsgBoxStyle.Information, "Drucken")
             Else
-                MsgBox("You are in the window of the second file. If you continue, its content will be printed.", 64, "Print")
+                MsgBox("You are in the window of the second file. If you continue, its content will be printed.", MsgBoxStyle.Information, "Print")
             End If
         End If
 
@@ -313,13 +313,13 @@ Partial Public Class Form1
         Dim ar() As String
         ' Splitting on CR alone leaves the LF of each CRLF at the start of the next element; the
         ' loop strips it.
-        ar = TextBox1.Text.Split(Chr(13))
+        ar = TextBox1.Text.Split(ControlChars.Cr)
         ' A text that ends with a line break leaves an empty piece after it, which is no line.
         If Strings.Right(TextBox1.Text, 2) = vbCrLf Then ReDim Preserve ar(ar.Length - 2)
         Dim ix As Integer
         For ix = 0 To ar.Length - 1
-            ar(ix) = (ar(ix)).Replace(Chr(13), "")
-            ar(ix) = (ar(ix)).Replace(Chr(10), "")
+            ar(ix) = (ar(ix)).Replace(vbCr, "")
+            ar(ix) = (ar(ix)).Replace(vbLf, "")
         Next ix
         ' The default string comparer sorts by the current culture. Every line gets a CRLF
         ' appended, the last one too. For "b" CRLF "a" the result is "a" CRLF "b" CRLF.

@@ -309,20 +309,20 @@ Partial Public Class Form1
             If Err.Number > 0 Then readError = 1
 
             newLine2 = 0
-            newLine2 = InStr(TextBox2.Text, Chr(10))
+            newLine2 = InStr(TextBox2.Text, vbLf)
 
             If newLine2 > 0 Then
 
                 ' Every CR is dropped, then every LF becomes CRLF, so LF-only and CRLF files both
                 ' end up with CRLF. For example, "a" CR LF "b" LF "c" becomes "a" CR LF "b" CR LF
                 ' "c". Text with no LF at all is left as read, so CR-only files keep their CRs.
-                TextBox2.Text = TextBox2.Text.Replace(Chr(13), "")
-                TextBox2.Text = TextBox2.Text.Replace(Chr(10), Chr(13) & Chr(10))
+                TextBox2.Text = TextBox2.Text.Replace(vbCr, "")
+                TextBox2.Text = TextBox2.Text.Replace(vbLf, vbCrLf)
 
             End If
 
             ' Only the help files lose one leading CRLF.
-            If OpenFileDialog2.FileName = My.Application.Info.DirectoryPath & "\Hilfe.txt" Or OpenFileDialog2.FileName = My.Application.Info.DirectoryPath & "\Help.txt" Then If Strings.Left(TextBox2.Text, 2) = Chr(13) & Chr(10) Then TextBox2.Text = Strings.Right(TextBox2.Text, Len(TextBox2.Text) - 2)
+            If OpenFileDialog2.FileName = My.Application.Info.DirectoryPath & "\Hilfe.txt" Or OpenFileDialog2.FileName = My.Application.Info.DirectoryPath & "\Help.txt" Then If Strings.Left(TextBox2.Text, 2) = vbCrLf Then TextBox2.Text = Strings.Right(TextBox2.Text, Len(TextBox2.Text) - 2)
 
             ' The help files leave it as it was, so Esc brings the last second file back in its
             ' encoding.
@@ -336,12 +336,12 @@ Partial Public Class Form1
             If Err.Number > 0 Then readError = 1
 
             newLine2 = 0
-            newLine2 = InStr(TextBox2.Text, Chr(10))
+            newLine2 = InStr(TextBox2.Text, vbLf)
 
             If newLine2 > 0 Then
 
-                TextBox2.Text = TextBox2.Text.Replace(Chr(13), "")
-                TextBox2.Text = TextBox2.Text.Replace(Chr(10), Chr(13) & Chr(10))
+                TextBox2.Text = TextBox2.Text.Replace(vbCr, "")
+                TextBox2.Text = TextBox2.Text.Replace(vbLf, vbCrLf)
 
             End If
 

@@ -50,9 +50,9 @@ Public Class Form5
             ueberlauf = 1
             Dim wrapAnswer
             If Form2.Lang.Text = "1" Then
-                wrapAnswer = MsgBox("Das Dokumentenende ist erreicht. Möchten Sie am Anfang des Dokuments fortfahren?", 36, "Suchen")
+                wrapAnswer = MsgBox("Das Dokumentenende ist erreicht. Möchten Sie am Anfang des Dokuments fortfahren?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Suchen")
             Else
-                wrapAnswer = MsgBox("The end of the document has been reached. Do you want to continue from the beginning of the document?", 36, "Find")
+                wrapAnswer = MsgBox("The end of the document has been reached. Do you want to continue from the beginning of the document?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Find")
             End If
             If wrapAnswer = MsgBoxResult.Yes Then
                 start = 1

@@ -121,9 +121,9 @@ Public Class Form6
                     Dim wrapAnswer
                     If Form2.Lang.Text = "1" Then
                         ' 36 is Yes/No plus the question icon.
-                        wrapAnswer = MsgBox("Das Dokumentenende ist erreicht. Möchten Sie am Anfang des Dokuments fortfahren?", 36, "Ersetzen")
+                        wrapAnswer = MsgBox("Das Dokumentenende ist erreicht. Möchten Sie am Anfang des Dokuments fortfahren?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Ersetzen")
                     Else
-                        wrapAnswer = MsgBox("The end of the document has been reached. Do you want to continue from the beginning of the document?", 36, "Replace")
+                        wrapAnswer = MsgBox("The end of the document has been reached. Do you want to continue from the beginning of the document?", MsgBoxStyle.YesNo + MsgBoxStyle.Question, "Replace")
                     End If
                     If wrapAnswer = MsgBoxResult.Yes Then
                         Form1.TextBox1.SelectionStart = 0
@@ -141,9 +141,9 @@ Public Class Form6
             If Form2.Lang.Text = "1" Then
                 ' 35 is Yes/No/Cancel plus the question icon. No skips this match, and Cancel ends
                 ' the loop.
-                replaceAnswer = MsgBox("Möchten Sie dieses Vorkommen ersetzen?", 35, "Ersetzen")
+                replaceAnswer = MsgBox("Möchten Sie dieses Vorkommen ersetzen?", MsgBoxStyle.YesNoCancel + MsgBoxStyle.Question, "Ersetzen")
             Else
-                replaceAnswer = MsgBox("Do you want to replace this appearance?", 35, "Replace")
+                replaceAnswer = MsgBox("Do you want to replace this appearance?", MsgBoxStyle.YesNoCancel + MsgBoxStyle.Question, "Replace")
             End If
             If replaceAnswer = MsgBoxResult.Yes Then
                 Dim p1 = Form1.TextBox1.SelectionStart
