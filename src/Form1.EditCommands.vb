@@ -272,14 +272,14 @@ Partial Public Class Form1
             End If
             ' A selection ending on a line feed would otherwise also bullet the line after it.
             If Asc(Strings.Right(Strings.Left(TextBox1.Text, TextBox1.SelectionStart + TextBox1.SelectionLength), 1)) = 10 Then TextBox1.SelectionLength = TextBox1.SelectionLength - 1
-            Dim startCP, fce As Integer
+            Dim startCP, lenCP As Integer
             startCP = TextBox1.SelectionStart
-            fce = TextBox1.SelectionLength
+            lenCP = TextBox1.SelectionLength
             If startCP = TextBox1.GetFirstCharIndexOfCurrentLine Then
                 startCP = startCP + 1
-                fce = fce - 1
+                lenCP = lenCP - 1
             End If
-            TextBox1.SelectionStart = startCP + fce
+            TextBox1.SelectionStart = startCP + lenCP
 
 5:
             Dim pos0

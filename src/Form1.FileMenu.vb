@@ -272,9 +272,9 @@ Partial Public Class Form1
         On Error Resume Next
         ' Fades the window in over ten ticks, with Opacity going 0.1, 0.2 … 1.0. The startup work
         ' below runs once, when the fade is complete.
-        mft += 1
-        Opacity = mft / 10
-        If mft = 10 Then
+        fadeInStep += 1
+        Opacity = fadeInStep / 10
+        If fadeInStep = 10 Then
             Timer3.Enabled = False
             If Command() = "/n" Then
                 Form12.Hide()

@@ -8,7 +8,7 @@ Partial Public Class Form1
     ''' = 1 depend on late binding.
     ''' </summary>
     Dim changes = 0, ctrlPressed = 0, oldChanges = 0, discardU8 = 0, fullScreen = 0, isMinimized = 0, isUTF8 = 0,
-        last2nd As String = "", last2nd_U8 = 0, last2nd_SelStart = 0, last2nd_SelLength = 0, mft = 0, notNow = 0, quitAfterSaving = 0,
+        last2nd As String = "", last2nd_U8 = 0, last2nd_SelStart = 0, last2nd_SelLength = 0, fadeInStep = 0, notNow = 0, quitAfterSaving = 0,
         coUndoSelStart = 0, coUndoSelLength = 0, searchIsOpen = 0, replaceIsOpen = 0, gotoIsOpen = 0,
         lastSelStart = 0, lastSelLength = 0, StrgT_St = -99, StrgT_Len = -99, StrgT2_St = -99, StrgT2_Len = -99
 
