@@ -50,7 +50,7 @@ Partial Public Class Form1
 
         Dim sb As New System.Text.StringBuilder()
         For Each b As Byte In myHashBuffer
-            sb.Append(b.ToString("x2").ToLower())
+            sb.Append(b.ToString("x2"))
         Next
 
         ' The hash is appended after the selection rather than replacing it.

@@ -318,8 +318,8 @@ Partial Public Class Form1
         If Strings.Right(TextBox1.Text, 2) = vbCrLf Then ReDim Preserve ar(ar.Length - 2)
         Dim ix As Integer
         For ix = 0 To ar.Length - 1
-            ar(ix) = (ar(ix)).Replace(vbCr, "")
-            ar(ix) = (ar(ix)).Replace(vbLf, "")
+            ar(ix) = ar(ix).Replace(vbCr, "")
+            ar(ix) = ar(ix).Replace(vbLf, "")
         Next ix
         ' The default string comparer sorts by the current culture. Every line gets a CRLF
         ' appended, the last one too. For "b" CRLF "a" the result is "a" CRLF "b" CRLF.

@@ -732,7 +732,7 @@ Partial Public Class Form1
             Dim builder As System.Text.StringBuilder = New System.Text.StringBuilder()
 
             For Each b As Byte In originalBytes
-                builder.Append(b.ToString("x2").ToLower())
+                builder.Append(b.ToString("x2"))
             Next
 
             ' The hash is inserted right after the selection and the selected text is kept.
